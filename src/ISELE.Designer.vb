@@ -1,0 +1,882 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class ISELE
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows フォーム デザイナで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents Label200 As System.Windows.Forms.Label
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents TextBox53 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox43 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox52 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox42 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox50 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox51 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox40 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox41 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox33 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox13 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox32 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox30 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox31 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox20 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox21 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents OK As System.Windows.Forms.Button
+    Friend WithEvents TextBox54 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox44 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox34 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox24 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox14 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox55 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox45 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox35 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox25 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox15 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox56 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox46 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox36 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox26 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox16 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.Button2 = New System.Windows.Forms.Button
+        Me.OK = New System.Windows.Forms.Button
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.TextBox56 = New System.Windows.Forms.TextBox
+        Me.TextBox46 = New System.Windows.Forms.TextBox
+        Me.TextBox36 = New System.Windows.Forms.TextBox
+        Me.TextBox26 = New System.Windows.Forms.TextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.TextBox16 = New System.Windows.Forms.TextBox
+        Me.Label29 = New System.Windows.Forms.Label
+        Me.Label28 = New System.Windows.Forms.Label
+        Me.TextBox54 = New System.Windows.Forms.TextBox
+        Me.TextBox44 = New System.Windows.Forms.TextBox
+        Me.TextBox34 = New System.Windows.Forms.TextBox
+        Me.TextBox24 = New System.Windows.Forms.TextBox
+        Me.Label27 = New System.Windows.Forms.Label
+        Me.TextBox14 = New System.Windows.Forms.TextBox
+        Me.TextBox55 = New System.Windows.Forms.TextBox
+        Me.TextBox45 = New System.Windows.Forms.TextBox
+        Me.TextBox35 = New System.Windows.Forms.TextBox
+        Me.TextBox25 = New System.Windows.Forms.TextBox
+        Me.Label26 = New System.Windows.Forms.Label
+        Me.TextBox15 = New System.Windows.Forms.TextBox
+        Me.Label25 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.TextBox53 = New System.Windows.Forms.TextBox
+        Me.TextBox43 = New System.Windows.Forms.TextBox
+        Me.TextBox33 = New System.Windows.Forms.TextBox
+        Me.TextBox23 = New System.Windows.Forms.TextBox
+        Me.TextBox13 = New System.Windows.Forms.TextBox
+        Me.TextBox52 = New System.Windows.Forms.TextBox
+        Me.TextBox42 = New System.Windows.Forms.TextBox
+        Me.TextBox32 = New System.Windows.Forms.TextBox
+        Me.TextBox22 = New System.Windows.Forms.TextBox
+        Me.TextBox12 = New System.Windows.Forms.TextBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.TextBox50 = New System.Windows.Forms.TextBox
+        Me.TextBox51 = New System.Windows.Forms.TextBox
+        Me.TextBox40 = New System.Windows.Forms.TextBox
+        Me.TextBox41 = New System.Windows.Forms.TextBox
+        Me.TextBox30 = New System.Windows.Forms.TextBox
+        Me.TextBox31 = New System.Windows.Forms.TextBox
+        Me.TextBox20 = New System.Windows.Forms.TextBox
+        Me.TextBox21 = New System.Windows.Forms.TextBox
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.TextBox11 = New System.Windows.Forms.TextBox
+        Me.TextBox10 = New System.Windows.Forms.TextBox
+        Me.Label15 = New System.Windows.Forms.Label
+        Me.Label14 = New System.Windows.Forms.Label
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.VScrollBar1 = New System.Windows.Forms.VScrollBar
+        Me.Label200 = New System.Windows.Forms.Label
+        Me.Label100 = New System.Windows.Forms.Label
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me.Label31 = New System.Windows.Forms.Label
+        Me.Label30 = New System.Windows.Forms.Label
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox
+        Me.Label38 = New System.Windows.Forms.Label
+        Me.Label37 = New System.Windows.Forms.Label
+        Me.Label36 = New System.Windows.Forms.Label
+        Me.Label35 = New System.Windows.Forms.Label
+        Me.Label34 = New System.Windows.Forms.Label
+        Me.Label33 = New System.Windows.Forms.Label
+        Me.Label32 = New System.Windows.Forms.Label
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(440, 248)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(56, 40)
+        Me.Button2.TabIndex = 71
+        Me.Button2.Text = "ｷｬﾝｾﾙ"
+        '
+        'OK
+        '
+        Me.OK.Location = New System.Drawing.Point(440, 200)
+        Me.OK.Name = "OK"
+        Me.OK.Size = New System.Drawing.Size(56, 40)
+        Me.OK.TabIndex = 70
+        Me.OK.Text = "O K"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.TextBox56)
+        Me.GroupBox1.Controls.Add(Me.TextBox46)
+        Me.GroupBox1.Controls.Add(Me.TextBox36)
+        Me.GroupBox1.Controls.Add(Me.TextBox26)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.TextBox16)
+        Me.GroupBox1.Controls.Add(Me.Label29)
+        Me.GroupBox1.Controls.Add(Me.Label28)
+        Me.GroupBox1.Controls.Add(Me.TextBox54)
+        Me.GroupBox1.Controls.Add(Me.TextBox44)
+        Me.GroupBox1.Controls.Add(Me.TextBox34)
+        Me.GroupBox1.Controls.Add(Me.TextBox24)
+        Me.GroupBox1.Controls.Add(Me.Label27)
+        Me.GroupBox1.Controls.Add(Me.TextBox14)
+        Me.GroupBox1.Controls.Add(Me.TextBox55)
+        Me.GroupBox1.Controls.Add(Me.TextBox45)
+        Me.GroupBox1.Controls.Add(Me.TextBox35)
+        Me.GroupBox1.Controls.Add(Me.TextBox25)
+        Me.GroupBox1.Controls.Add(Me.Label26)
+        Me.GroupBox1.Controls.Add(Me.TextBox15)
+        Me.GroupBox1.Controls.Add(Me.Label25)
+        Me.GroupBox1.Controls.Add(Me.Label10)
+        Me.GroupBox1.Controls.Add(Me.TextBox53)
+        Me.GroupBox1.Controls.Add(Me.TextBox43)
+        Me.GroupBox1.Controls.Add(Me.TextBox33)
+        Me.GroupBox1.Controls.Add(Me.TextBox23)
+        Me.GroupBox1.Controls.Add(Me.TextBox13)
+        Me.GroupBox1.Controls.Add(Me.TextBox52)
+        Me.GroupBox1.Controls.Add(Me.TextBox42)
+        Me.GroupBox1.Controls.Add(Me.TextBox32)
+        Me.GroupBox1.Controls.Add(Me.TextBox22)
+        Me.GroupBox1.Controls.Add(Me.TextBox12)
+        Me.GroupBox1.Controls.Add(Me.Label11)
+        Me.GroupBox1.Controls.Add(Me.TextBox50)
+        Me.GroupBox1.Controls.Add(Me.TextBox51)
+        Me.GroupBox1.Controls.Add(Me.TextBox40)
+        Me.GroupBox1.Controls.Add(Me.TextBox41)
+        Me.GroupBox1.Controls.Add(Me.TextBox30)
+        Me.GroupBox1.Controls.Add(Me.TextBox31)
+        Me.GroupBox1.Controls.Add(Me.TextBox20)
+        Me.GroupBox1.Controls.Add(Me.TextBox21)
+        Me.GroupBox1.Controls.Add(Me.Label9)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Controls.Add(Me.TextBox11)
+        Me.GroupBox1.Controls.Add(Me.TextBox10)
+        Me.GroupBox1.Controls.Add(Me.Label15)
+        Me.GroupBox1.Controls.Add(Me.Label14)
+        Me.GroupBox1.Controls.Add(Me.Label13)
+        Me.GroupBox1.Controls.Add(Me.Label12)
+        Me.GroupBox1.Controls.Add(Me.VScrollBar1)
+        Me.GroupBox1.Location = New System.Drawing.Point(24, 48)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(400, 192)
+        Me.GroupBox1.TabIndex = 68
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "部材端接続コードの入力"
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label2.Location = New System.Drawing.Point(328, 24)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(64, 16)
+        Me.Label2.TabIndex = 126
+        Me.Label2.Text = "fc(細長比)"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TextBox56
+        '
+        Me.TextBox56.Enabled = False
+        Me.TextBox56.Location = New System.Drawing.Point(328, 152)
+        Me.TextBox56.Name = "TextBox56"
+        Me.TextBox56.Size = New System.Drawing.Size(48, 19)
+        Me.TextBox56.TabIndex = 56
+        Me.TextBox56.Text = "*"
+        Me.TextBox56.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox46
+        '
+        Me.TextBox46.Enabled = False
+        Me.TextBox46.Location = New System.Drawing.Point(328, 128)
+        Me.TextBox46.Name = "TextBox46"
+        Me.TextBox46.Size = New System.Drawing.Size(48, 19)
+        Me.TextBox46.TabIndex = 46
+        Me.TextBox46.Text = "*"
+        Me.TextBox46.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox36
+        '
+        Me.TextBox36.Enabled = False
+        Me.TextBox36.Location = New System.Drawing.Point(328, 104)
+        Me.TextBox36.Name = "TextBox36"
+        Me.TextBox36.Size = New System.Drawing.Size(48, 19)
+        Me.TextBox36.TabIndex = 36
+        Me.TextBox36.Text = "*"
+        Me.TextBox36.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox26
+        '
+        Me.TextBox26.Enabled = False
+        Me.TextBox26.Location = New System.Drawing.Point(328, 80)
+        Me.TextBox26.Name = "TextBox26"
+        Me.TextBox26.Size = New System.Drawing.Size(48, 19)
+        Me.TextBox26.TabIndex = 26
+        Me.TextBox26.Text = "*"
+        Me.TextBox26.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label1.Location = New System.Drawing.Point(328, 40)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(48, 16)
+        Me.Label1.TabIndex = 125
+        Me.Label1.Text = "座屈長"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TextBox16
+        '
+        Me.TextBox16.Location = New System.Drawing.Point(328, 56)
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.Size = New System.Drawing.Size(48, 19)
+        Me.TextBox16.TabIndex = 16
+        Me.TextBox16.Text = "1234.5"
+        Me.TextBox16.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label29
+        '
+        Me.Label29.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label29.Location = New System.Drawing.Point(264, 24)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(40, 16)
+        Me.Label29.TabIndex = 119
+        Me.Label29.Text = "分割"
+        Me.Label29.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label28
+        '
+        Me.Label28.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label28.Location = New System.Drawing.Point(120, 24)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(96, 16)
+        Me.Label28.TabIndex = 118
+        Me.Label28.Text = "第3節点座標"
+        Me.Label28.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TextBox54
+        '
+        Me.TextBox54.Enabled = False
+        Me.TextBox54.Location = New System.Drawing.Point(248, 152)
+        Me.TextBox54.Name = "TextBox54"
+        Me.TextBox54.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox54.TabIndex = 54
+        Me.TextBox54.Text = "*"
+        Me.TextBox54.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox44
+        '
+        Me.TextBox44.Enabled = False
+        Me.TextBox44.Location = New System.Drawing.Point(248, 128)
+        Me.TextBox44.Name = "TextBox44"
+        Me.TextBox44.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox44.TabIndex = 44
+        Me.TextBox44.Text = "*"
+        Me.TextBox44.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox34
+        '
+        Me.TextBox34.Enabled = False
+        Me.TextBox34.Location = New System.Drawing.Point(248, 104)
+        Me.TextBox34.Name = "TextBox34"
+        Me.TextBox34.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox34.TabIndex = 34
+        Me.TextBox34.Text = "*"
+        Me.TextBox34.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox24
+        '
+        Me.TextBox24.Enabled = False
+        Me.TextBox24.Location = New System.Drawing.Point(248, 80)
+        Me.TextBox24.Name = "TextBox24"
+        Me.TextBox24.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox24.TabIndex = 24
+        Me.TextBox24.Text = "*"
+        Me.TextBox24.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label27
+        '
+        Me.Label27.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label27.Location = New System.Drawing.Point(248, 40)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(32, 16)
+        Me.Label27.TabIndex = 112
+        Me.Label27.Text = "長さ"
+        Me.Label27.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TextBox14
+        '
+        Me.TextBox14.Location = New System.Drawing.Point(248, 56)
+        Me.TextBox14.Name = "TextBox14"
+        Me.TextBox14.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox14.TabIndex = 14
+        Me.TextBox14.Text = "0"
+        Me.TextBox14.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox55
+        '
+        Me.TextBox55.Enabled = False
+        Me.TextBox55.Location = New System.Drawing.Point(288, 152)
+        Me.TextBox55.Name = "TextBox55"
+        Me.TextBox55.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox55.TabIndex = 55
+        Me.TextBox55.Text = "*"
+        Me.TextBox55.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox45
+        '
+        Me.TextBox45.Enabled = False
+        Me.TextBox45.Location = New System.Drawing.Point(288, 128)
+        Me.TextBox45.Name = "TextBox45"
+        Me.TextBox45.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox45.TabIndex = 45
+        Me.TextBox45.Text = "*"
+        Me.TextBox45.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox35
+        '
+        Me.TextBox35.Enabled = False
+        Me.TextBox35.Location = New System.Drawing.Point(288, 104)
+        Me.TextBox35.Name = "TextBox35"
+        Me.TextBox35.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox35.TabIndex = 35
+        Me.TextBox35.Text = "*"
+        Me.TextBox35.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox25
+        '
+        Me.TextBox25.Enabled = False
+        Me.TextBox25.Location = New System.Drawing.Point(288, 80)
+        Me.TextBox25.Name = "TextBox25"
+        Me.TextBox25.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox25.TabIndex = 25
+        Me.TextBox25.Text = "*"
+        Me.TextBox25.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label26
+        '
+        Me.Label26.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label26.Location = New System.Drawing.Point(280, 40)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(40, 16)
+        Me.Label26.TabIndex = 106
+        Me.Label26.Text = "点数"
+        Me.Label26.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TextBox15
+        '
+        Me.TextBox15.Location = New System.Drawing.Point(288, 56)
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox15.TabIndex = 15
+        Me.TextBox15.Text = "2"
+        Me.TextBox15.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label25
+        '
+        Me.Label25.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label25.Location = New System.Drawing.Point(208, 40)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(16, 16)
+        Me.Label25.TabIndex = 105
+        Me.Label25.Text = "Z"
+        Me.Label25.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label10
+        '
+        Me.Label10.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label10.Location = New System.Drawing.Point(168, 40)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(16, 16)
+        Me.Label10.TabIndex = 104
+        Me.Label10.Text = "Y"
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'TextBox53
+        '
+        Me.TextBox53.Enabled = False
+        Me.TextBox53.Location = New System.Drawing.Point(192, 152)
+        Me.TextBox53.Name = "TextBox53"
+        Me.TextBox53.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox53.TabIndex = 53
+        Me.TextBox53.Text = "*"
+        Me.TextBox53.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox43
+        '
+        Me.TextBox43.Enabled = False
+        Me.TextBox43.Location = New System.Drawing.Point(192, 128)
+        Me.TextBox43.Name = "TextBox43"
+        Me.TextBox43.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox43.TabIndex = 43
+        Me.TextBox43.Text = "*"
+        Me.TextBox43.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox33
+        '
+        Me.TextBox33.Enabled = False
+        Me.TextBox33.Location = New System.Drawing.Point(192, 104)
+        Me.TextBox33.Name = "TextBox33"
+        Me.TextBox33.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox33.TabIndex = 33
+        Me.TextBox33.Text = "*"
+        Me.TextBox33.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox23
+        '
+        Me.TextBox23.Enabled = False
+        Me.TextBox23.Location = New System.Drawing.Point(192, 80)
+        Me.TextBox23.Name = "TextBox23"
+        Me.TextBox23.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox23.TabIndex = 23
+        Me.TextBox23.Text = "*"
+        Me.TextBox23.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox13
+        '
+        Me.TextBox13.Enabled = False
+        Me.TextBox13.Location = New System.Drawing.Point(192, 56)
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox13.TabIndex = 13
+        Me.TextBox13.Text = "0"
+        Me.TextBox13.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox52
+        '
+        Me.TextBox52.Location = New System.Drawing.Point(152, 152)
+        Me.TextBox52.Name = "TextBox52"
+        Me.TextBox52.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox52.TabIndex = 52
+        Me.TextBox52.Text = "*"
+        Me.TextBox52.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox42
+        '
+        Me.TextBox42.Enabled = False
+        Me.TextBox42.Location = New System.Drawing.Point(152, 128)
+        Me.TextBox42.Name = "TextBox42"
+        Me.TextBox42.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox42.TabIndex = 42
+        Me.TextBox42.Text = "*"
+        Me.TextBox42.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox32
+        '
+        Me.TextBox32.Enabled = False
+        Me.TextBox32.Location = New System.Drawing.Point(152, 104)
+        Me.TextBox32.Name = "TextBox32"
+        Me.TextBox32.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox32.TabIndex = 32
+        Me.TextBox32.Text = "*"
+        Me.TextBox32.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox22
+        '
+        Me.TextBox22.Enabled = False
+        Me.TextBox22.Location = New System.Drawing.Point(152, 80)
+        Me.TextBox22.Name = "TextBox22"
+        Me.TextBox22.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox22.TabIndex = 22
+        Me.TextBox22.Text = "*"
+        Me.TextBox22.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox12
+        '
+        Me.TextBox12.Enabled = False
+        Me.TextBox12.Location = New System.Drawing.Point(152, 56)
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox12.TabIndex = 12
+        Me.TextBox12.Text = "0"
+        Me.TextBox12.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label11
+        '
+        Me.Label11.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label11.ForeColor = System.Drawing.Color.Blue
+        Me.Label11.Location = New System.Drawing.Point(24, 56)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(24, 16)
+        Me.Label11.TabIndex = 81
+        Me.Label11.Text = "1"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'TextBox50
+        '
+        Me.TextBox50.Enabled = False
+        Me.TextBox50.Location = New System.Drawing.Point(72, 152)
+        Me.TextBox50.Name = "TextBox50"
+        Me.TextBox50.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox50.TabIndex = 50
+        Me.TextBox50.Text = "*"
+        Me.TextBox50.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'TextBox51
+        '
+        Me.TextBox51.Enabled = False
+        Me.TextBox51.Location = New System.Drawing.Point(112, 152)
+        Me.TextBox51.Name = "TextBox51"
+        Me.TextBox51.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox51.TabIndex = 51
+        Me.TextBox51.Text = "*"
+        Me.TextBox51.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox40
+        '
+        Me.TextBox40.Enabled = False
+        Me.TextBox40.Location = New System.Drawing.Point(72, 128)
+        Me.TextBox40.Name = "TextBox40"
+        Me.TextBox40.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox40.TabIndex = 40
+        Me.TextBox40.Text = "*"
+        Me.TextBox40.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'TextBox41
+        '
+        Me.TextBox41.Enabled = False
+        Me.TextBox41.Location = New System.Drawing.Point(112, 128)
+        Me.TextBox41.Name = "TextBox41"
+        Me.TextBox41.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox41.TabIndex = 41
+        Me.TextBox41.Text = "*"
+        Me.TextBox41.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox30
+        '
+        Me.TextBox30.Enabled = False
+        Me.TextBox30.Location = New System.Drawing.Point(72, 104)
+        Me.TextBox30.Name = "TextBox30"
+        Me.TextBox30.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox30.TabIndex = 30
+        Me.TextBox30.Text = "*"
+        Me.TextBox30.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'TextBox31
+        '
+        Me.TextBox31.Enabled = False
+        Me.TextBox31.Location = New System.Drawing.Point(112, 104)
+        Me.TextBox31.Name = "TextBox31"
+        Me.TextBox31.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox31.TabIndex = 31
+        Me.TextBox31.Text = "*"
+        Me.TextBox31.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox20
+        '
+        Me.TextBox20.Enabled = False
+        Me.TextBox20.Location = New System.Drawing.Point(72, 80)
+        Me.TextBox20.Name = "TextBox20"
+        Me.TextBox20.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox20.TabIndex = 20
+        Me.TextBox20.Text = "*"
+        Me.TextBox20.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'TextBox21
+        '
+        Me.TextBox21.Enabled = False
+        Me.TextBox21.Location = New System.Drawing.Point(112, 80)
+        Me.TextBox21.Name = "TextBox21"
+        Me.TextBox21.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox21.TabIndex = 21
+        Me.TextBox21.Text = "*"
+        Me.TextBox21.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label9
+        '
+        Me.Label9.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label9.Location = New System.Drawing.Point(128, 40)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(16, 16)
+        Me.Label9.TabIndex = 10
+        Me.Label9.Text = "X"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label8
+        '
+        Me.Label8.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label8.Location = New System.Drawing.Point(72, 40)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(40, 16)
+        Me.Label8.TabIndex = 9
+        Me.Label8.Text = "y軸"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TextBox11
+        '
+        Me.TextBox11.Enabled = False
+        Me.TextBox11.Location = New System.Drawing.Point(112, 56)
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.Size = New System.Drawing.Size(40, 19)
+        Me.TextBox11.TabIndex = 11
+        Me.TextBox11.Text = "0"
+        Me.TextBox11.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox10
+        '
+        Me.TextBox10.Location = New System.Drawing.Point(72, 56)
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.Size = New System.Drawing.Size(24, 19)
+        Me.TextBox10.TabIndex = 10
+        Me.TextBox10.Text = "Y"
+        Me.TextBox10.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label15
+        '
+        Me.Label15.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label15.ForeColor = System.Drawing.Color.Blue
+        Me.Label15.Location = New System.Drawing.Point(24, 152)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(24, 16)
+        Me.Label15.TabIndex = 85
+        Me.Label15.Text = "*"
+        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label14
+        '
+        Me.Label14.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label14.ForeColor = System.Drawing.Color.Blue
+        Me.Label14.Location = New System.Drawing.Point(24, 128)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(24, 16)
+        Me.Label14.TabIndex = 84
+        Me.Label14.Text = "*"
+        Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label13
+        '
+        Me.Label13.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label13.ForeColor = System.Drawing.Color.Blue
+        Me.Label13.Location = New System.Drawing.Point(24, 104)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(24, 16)
+        Me.Label13.TabIndex = 83
+        Me.Label13.Text = "*"
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label12
+        '
+        Me.Label12.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label12.ForeColor = System.Drawing.Color.Blue
+        Me.Label12.Location = New System.Drawing.Point(24, 80)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(24, 16)
+        Me.Label12.TabIndex = 82
+        Me.Label12.Text = "*"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'VScrollBar1
+        '
+        Me.VScrollBar1.LargeChange = 2
+        Me.VScrollBar1.Location = New System.Drawing.Point(48, 40)
+        Me.VScrollBar1.Maximum = 2
+        Me.VScrollBar1.Name = "VScrollBar1"
+        Me.VScrollBar1.Size = New System.Drawing.Size(16, 144)
+        Me.VScrollBar1.TabIndex = 0
+        '
+        'Label200
+        '
+        Me.Label200.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label200.ForeColor = System.Drawing.Color.FromArgb(0, 0, 192)
+        Me.Label200.Location = New System.Drawing.Point(88, 16)
+        Me.Label200.Name = "Label200"
+        Me.Label200.Size = New System.Drawing.Size(48, 16)
+        Me.Label200.TabIndex = 67
+        Me.Label200.Text = "0"
+        '
+        'Label100
+        '
+        Me.Label100.Font = New System.Drawing.Font("ＭＳ 明朝", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label100.Location = New System.Drawing.Point(16, 16)
+        Me.Label100.Name = "Label100"
+        Me.Label100.Size = New System.Drawing.Size(72, 16)
+        Me.Label100.TabIndex = 66
+        Me.Label100.Text = "部材数="
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.Label31)
+        Me.GroupBox3.Controls.Add(Me.Label30)
+        Me.GroupBox3.Location = New System.Drawing.Point(256, 256)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(168, 72)
+        Me.GroupBox3.TabIndex = 70
+        Me.GroupBox3.TabStop = False
+        Me.GroupBox3.Text = "分割・既定値"
+        '
+        'Label31
+        '
+        Me.Label31.Location = New System.Drawing.Point(16, 48)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Size = New System.Drawing.Size(144, 16)
+        Me.Label31.TabIndex = 1
+        Me.Label31.Text = "点数=2《始点と終点の2点》"
+        '
+        'Label30
+        '
+        Me.Label30.Location = New System.Drawing.Point(16, 24)
+        Me.Label30.Name = "Label30"
+        Me.Label30.Size = New System.Drawing.Size(128, 16)
+        Me.Label30.TabIndex = 0
+        Me.Label30.Text = "長さ=0《始点と終点のみ》"
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Controls.Add(Me.Label38)
+        Me.GroupBox4.Controls.Add(Me.Label37)
+        Me.GroupBox4.Controls.Add(Me.Label36)
+        Me.GroupBox4.Controls.Add(Me.Label35)
+        Me.GroupBox4.Controls.Add(Me.Label34)
+        Me.GroupBox4.Controls.Add(Me.Label33)
+        Me.GroupBox4.Controls.Add(Me.Label32)
+        Me.GroupBox4.Location = New System.Drawing.Point(80, 248)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(160, 104)
+        Me.GroupBox4.TabIndex = 71
+        Me.GroupBox4.TabStop = False
+        Me.GroupBox4.Text = "y軸方向"
+        '
+        'Label38
+        '
+        Me.Label38.Location = New System.Drawing.Point(72, 72)
+        Me.Label38.Name = "Label38"
+        Me.Label38.Size = New System.Drawing.Size(80, 16)
+        Me.Label38.TabIndex = 8
+        Me.Label38.Text = "どっちでもOK"
+        '
+        'Label37
+        '
+        Me.Label37.Location = New System.Drawing.Point(72, 56)
+        Me.Label37.Name = "Label37"
+        Me.Label37.Size = New System.Drawing.Size(80, 16)
+        Me.Label37.TabIndex = 7
+        Me.Label37.Text = "英字/ﾃﾝｷｰ"
+        '
+        'Label36
+        '
+        Me.Label36.Location = New System.Drawing.Point(16, 80)
+        Me.Label36.Name = "Label36"
+        Me.Label36.Size = New System.Drawing.Size(32, 16)
+        Me.Label36.TabIndex = 6
+        Me.Label36.Text = "Z=3"
+        '
+        'Label35
+        '
+        Me.Label35.Location = New System.Drawing.Point(16, 64)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Size = New System.Drawing.Size(32, 16)
+        Me.Label35.TabIndex = 5
+        Me.Label35.Text = "Y=2"
+        '
+        'Label34
+        '
+        Me.Label34.ForeColor = System.Drawing.Color.Red
+        Me.Label34.Location = New System.Drawing.Point(48, 24)
+        Me.Label34.Name = "Label34"
+        Me.Label34.Size = New System.Drawing.Size(104, 16)
+        Me.Label34.TabIndex = 4
+        Me.Label34.Text = "第3座標設定要！"
+        Me.Label34.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label33
+        '
+        Me.Label33.Location = New System.Drawing.Point(16, 48)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Size = New System.Drawing.Size(32, 16)
+        Me.Label33.TabIndex = 1
+        Me.Label33.Text = "X=1"
+        '
+        'Label32
+        '
+        Me.Label32.Location = New System.Drawing.Point(16, 24)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Size = New System.Drawing.Size(32, 16)
+        Me.Label32.TabIndex = 0
+        Me.Label32.Text = "W=0"
+        '
+        'ISELE
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
+        Me.ClientSize = New System.Drawing.Size(520, 374)
+        Me.Controls.Add(Me.GroupBox4)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.Label200)
+        Me.Controls.Add(Me.Label100)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.OK)
+        Me.Name = "ISELE"
+        Me.Text = "部材各種条件の入力"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox4.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class
