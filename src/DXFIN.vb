@@ -55,7 +55,7 @@ Public Class DXFIN
             Module1.KEYWORD = 0
             FL0 = openFD.FileName  'ディレクトリー＋ﾌｧｲﾙ拡張子名
             ' The last four characters, ".DXF", are removed. The loop then cuts the text up to
-            ' each "\" until none is left. For "C:\W\JOB.DXF", MJ becomes "JOB", ML becomes 3 and
+            ' each "\" or "/" until none is left. For "C:\W\JOB.DXF", MJ becomes "JOB", ML becomes 3 and
             ' DR0 becomes "C:\W\".
             LL = FL0.Length - 4    '拡張子(.DXF)を除いた長さ
             DRX = FL0.Substring(0, LL)    'ディレクトリーjob名を切出す
@@ -63,7 +63,7 @@ Public Class DXFIN
             L = 1
             While L > 0
                 ML = Len(MJ)
-                L = InStr(MJ, "\", CompareMethod.Binary)
+                L = InStr(MJ.Replace("/", "\"), "\", CompareMethod.Binary)
                 MJ = MJ.Substring(MJ.Length - (ML - L))
             End While
             DR0 = DRX.Substring(0, LL - ML)

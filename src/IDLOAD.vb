@@ -30,12 +30,12 @@ Public Class IDLOAD
             DRX = FL0.Substring(0, LL)
             MJ = DRX
 
-            ' Strips everything up to each backslash, so MJ ends as the bare file name and M as
+            ' Strips everything up to each "\" or "/", so MJ ends as the bare file name and M as
             ' its length. For C:\A\B.MRX, DRX is C:\A\B, MJ is B and DR0 is C:\A\.
             L = 1
             Do While L > 0
                 M = Len(MJ)
-                L = InStr(MJ, "\")
+                L = InStr(MJ.Replace("/", "\"), "\")
                 MJ = MJ.Substring(MJ.Length - (M - L))
             Loop
             DR0 = DRX.Substring(0, (LL - M))

@@ -32,12 +32,12 @@ Public Class IDSAVE
                 DRX = FL0.Substring(0, LL)
                 MJ = DRX
                 L = 1
-                ' Strips one folder per pass up to each "\"; afterwards MJ is the bare name and
+                ' Strips one folder per pass up to each "\" or "/"; afterwards MJ is the bare name and
                 ' Ext its length. Example: "C:\A\B.MRX" gives DRX "C:\A\B", MJ "B", Ext 1 and DR0
                 ' "C:\A\" with its trailing backslash.
                 While L > 0
                     Ext = Len(MJ)
-                    L = InStr(MJ, "\")
+                    L = InStr(MJ.Replace("/", "\"), "\")
                     MJ = MJ.Substring(MJ.Length - (Ext - L))
                 End While
                 Len_Renamed = MJ

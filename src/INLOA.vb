@@ -432,6 +432,7 @@ Public Class INLOA
     End Sub
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
+        Dim icheck, IX
         On Error GoTo 30
         II = 5
         If II > NLOAD Then II = NLOAD

@@ -1,8 +1,10 @@
 Partial Public Class INMAT
     Inherits System.Windows.Forms.Form
 
-    Dim comboin() As System.Windows.Forms.ComboBox
-    Dim datain(,) As System.Windows.Forms.TextBox
+    Dim comboin(5) As System.Windows.Forms.ComboBox
+    Dim datain(5, 7) As System.Windows.Forms.TextBox
+    Dim buttonin(5) As System.Windows.Forms.Button
+    Dim labelin(5) As System.Windows.Forms.Label
     Dim LK, LN, LK0 As Integer
     Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
 

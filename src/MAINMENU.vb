@@ -446,7 +446,7 @@ Public Class MAINMENU
     End Sub
 
     Private Sub DXF01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DXF01.Click
-        Dim jj As New DXFIN_MENU
+        Dim jj As New DXFIN
         jj.ShowDialog()
         jj.Dispose()
         ' Sorting is offered only when the import produced a titled model with nodes.

@@ -1,0 +1,3 @@
+Public Class DXFOUT_MENU
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class INPOI
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class OPSION
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class PRINTKY
+    Inherits System.Windows.Forms.Form
+End Class
