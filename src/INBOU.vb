@@ -174,7 +174,7 @@ Public Class INBOU
                 Call KEYSUBF1()
                 MM = 21
             Case Keys.F6
-                If NPOIN > 1 Then
+                If NBOUN > 1 Then
                     Call KEYSUBF6()
                     MM = 26
                 End If
@@ -196,7 +196,7 @@ Public Class INBOU
     End Sub
 
     ''' <summary>
-    ''' Writes all five visible rows back to records K+1 to K+5, then redraws from L. K must still
+    ''' Writes the visible rows back to records K+1 to K+5, then redraws from L. K must still
     ''' be the old offset when this runs, and KEYSUB2X moves it to L. On a conversion error the
     ''' message is shown and no redraw happens.
     ''' </summary>
@@ -209,6 +209,7 @@ Public Class INBOU
         Next
         ' *** UPDATED DATA ***
         For I = 1 To 5
+            If I > NBOUN Then Exit For
             Jwork = ""
             J = I + K
             LBOUN(J) = CInt(Datain(I, 0).Text)

@@ -174,7 +174,7 @@ Public Class INELE
                 MM = 21
 
             Case Keys.F6
-                If NPOIN > 1 Then
+                If NELEM > 1 Then
                     Call KEYSUBF6()
                     MM = 26
                 End If
@@ -247,6 +247,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
         ReDim YCODLB(NELEM)
         ReDim YCODPB(NELEM, 3)
         ReDim CUTLEB(NELEM)
+        ReDim NCUTPB(NELEM)
         ReDim LCODEB(NELEM, 12)
         ReDim WGRAVB(NELEM)
         ReDim ZAKTLB(NELEM)
@@ -260,6 +261,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
                 YCODPB(I, J) = YCODP(I, J)
             Next J
             CUTLEB(I) = CUTLE(I)
+            NCUTPB(I) = NCUTP(I)
             WGRAVB(I) = WGRAV(I)
             For J = 1 To 12
                 LCODEB(I, J) = LCODE(I, J)
@@ -293,6 +295,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
                 YCODP(I, J) = YCODPB(I, J)
             Next J
             CUTLE(I) = CUTLEB(I)
+            NCUTP(I) = NCUTPB(I)
             WGRAV(I) = WGRAVB(I)
             For J = 1 To 12
                 LCODE(I, J) = LCODEB(I, J)
@@ -309,7 +312,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
                 YCODP(I, J) = YCODPB(I - 1, J)
             Next J
             CUTLE(I) = CUTLEB(I - 1)
-            NCUTP(I) = NCUTP(I - 1)
+            NCUTP(I) = NCUTPB(I - 1)
             For J = 1 To 12
                 LCODE(I, J) = LCODEB(I - 1, J)
             Next J
@@ -329,11 +332,9 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
             datain(NELEM, 3).Enabled = True
         End If
 
-        ' Loads on elements after I0 are renumbered to follow their element; a load on I0
-        ' itself is set to 0.
+        ' Loads on I0 and the elements after it are renumbered to follow their element.
         For I = 1 To NLOAD
-            If LLOAD(I) = I0 Then LLOAD(I) = 0
-            If LLOAD(I) > I0 Then LLOAD(I) = LLOAD(I) + 1
+            If LLOAD(I) >= I0 Then LLOAD(I) = LLOAD(I) + 1
         Next I
 
     End Sub

@@ -136,7 +136,7 @@ Public Class INFOR
                     If N = 5 And N + K < NFORC Then
                         L = K + 1
                         Call KEYSUB2()
-                        datain(N + 1, 0).Focus()
+                        datain(N, 0).Focus()
                     End If
 
                 End If
@@ -191,6 +191,7 @@ Public Class INFOR
             If datain(N, I).Text = "" Then datain(N, I).Text = "0"
         Next I
         For I = 1 To 5
+            If I > NFORC Then Exit For
             ' The global row is the display row plus K, e.g. K=3, display row 2 → row 5. The rows
             ' are saved under the old K here, before KEYSUB2X sets K to L.
             J = I + K       'K=表示開始行-1

@@ -219,7 +219,7 @@ Public Class INLOA
         ' above 20 only redraws, because insert and delete have already rewritten the arrays.
         If MM = 5 Or MM = 11 Then KEYSUB2() : CType(sender, TextBox).SelectAll()
         If MM > 20 Then KEYSUB2X()
-        If MM > 20 And NFORC >= 5 Then VScrollBar1.Maximum = NLOAD - 4
+        If MM > 20 And NLOAD >= 5 Then VScrollBar1.Maximum = NLOAD - 4
     End Sub
     Private Sub KEYSUB2()
         On Error GoTo 30
@@ -229,6 +229,7 @@ Public Class INLOA
             If datain(N, I).Text = "" Then datain(N, I).Text = "0"
         Next I
         For I = 1 To 5
+            If I > NLOAD Then Exit For
             J = I + K
             LLOAD(J) = datain(I, 0).Text
             For JJ = 1 To 4

@@ -530,6 +530,7 @@ Public Class INSET
 
 
         '----------------------------------------------------------
+        KEYWORD = 0
         Me.Close()
 
         Exit Sub

@@ -204,6 +204,7 @@ Public Class ISBOU
         Next I
 
         For I = 1 To 5        ' ROW
+            If I > NBOUN Then Exit For
             Dim X As Object
             X = ""
             J = I + K

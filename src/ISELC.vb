@@ -180,9 +180,10 @@ Public Class ISELC
                 datain(N, I).Text = "0"
             End If
         Next I
-        ' Saves all five visible rows under the old offset K before KEYSUB2X moves K to L.
+        ' Saves the visible rows under the old offset K before KEYSUB2X moves K to L.
         ' Reversing these steps would store values under the wrong members.
         For I = 1 To 5
+            If I > NELEM Then Exit For
             J = I + K
             For JJ = 1 To 12
                 LCODE(J, JJ) = CInt(datain(I, JJ).Text)

@@ -153,6 +153,7 @@ Public Class ISELE
     Private Sub KEYSUB2()
         On Error GoTo LABK1
         For I = 1 To 5
+            If I > NELEM Then Exit For
             ' K is the member offset of the top visible row. The rows are written back at the old
             ' K before KEYSUB2X moves the view to L; otherwise the edits on screen would be lost.
             J = I + K

@@ -195,6 +195,7 @@ Public Class ISMAT
         ' This writes the visible page back at the old offset K before KEYSUB2X moves to L.
         ' Reversing the two steps would lose the edits on screen.
         For I = 1 To 5
+            If I > NMATS Then Exit For
             J = I + K
             PROPS(J, 1) = datain(I, 1).Text
             PROPS(J, 2) = datain(I, 2).Text
