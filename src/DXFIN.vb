@@ -520,6 +520,7 @@ LOOP5:
                     For Module1.K = 1 To 3
                         FCM0(Module1.L, Module1.K) = FCM0(Module1.L + 1, Module1.K)
                     Next Module1.K
+                    For Module1.K = 1 To 6 : FCM(Module1.L, Module1.K) = FCM(Module1.L + 1, Module1.K) : Next Module1.K
                 Next Module1.L
 
                 Module1.I = Module1.I - 1
@@ -575,6 +576,8 @@ LOOP5:
                     For Module1.K = 1 To 3
                         PCM(Module1.L, Module1.K) = PCM(Module1.L + 1, Module1.K)
                     Next Module1.K
+                    For Module1.K = 1 To 4 : PWCM(Module1.L, Module1.K) = PWCM(Module1.L + 1, Module1.K) : Next Module1.K
+                    For Module1.K = 1 To 2 : PCMNO(Module1.L, Module1.K) = PCMNO(Module1.L + 1, Module1.K) : Next Module1.K
                 Next Module1.L
 
                 Module1.I = Module1.I - 1
@@ -942,12 +945,16 @@ LOOP5:
             End If
 
         End If
+        ' The imported model is a new, unsaved one: KEYWORD no longer a counter, no results, and
+        ' FL0 no longer the drawing, so a save asks for a name and never writes over the .DXF.
+        Module1.KEYWORD = 0 : FL0 = "" : MARIAN = 0
         Me.Close() : Exit Sub
 
 ErrorHandler:
         ' A is the last value read, so the message shows where in the file parsing stopped.
         MsgBox(A & vbCrLf & "ｴﾗｰNo:" & Err.Number & "…" & ErrorToString(Err.Number), 16)
         FileClose(1)
+        Module1.KEYWORD = 0 : FL0 = "" : MARIAN = 0
         Me.Close()
         Exit Sub
 
