@@ -27,6 +27,7 @@ Public Class DXFINTests
 
     <Fact>
     Public Sub StrayNotesDoNotShiftForceAndLoad()
+        ' A force note and a load note that match no node or member go ahead of the real ones.
         Dim file = Sample("SAMPLE.DXF")
         Dim real = "  0" & vbLf & "TEXT" & vbLf & "  5" & vbLf & "108"
         Dim stray = "  0|TEXT|  5|1F0|100|AcDbText| 10|1000.0| 20|0.0| 30|1000.0|  1|FCY=-9|100|AcDbText|" &
