@@ -650,7 +650,7 @@ L7:     NN = 721
             Next IELEM
 
             '------------------------------------------------INFOHE  HEAT
-            If OUTHE Then
+            If OUTHE And ASMAX <> 0 Then
                 ' The largest displacement ASMAX is drawn HENIMAX * DIMSCALE long. XLN = 1 makes
                 ' these lines HIDDEN and is reset afterwards.
                 ASSCALE = HENIMAX * DIMSCALE / ASMAX
@@ -1183,8 +1183,9 @@ L8:     FileClose(1)
 ' of its own. Reaching the end of a template raises this error, and KEYWORD tells the handler
 ' which label follows that loop. File 2 is closed here so the next template can reopen number 2.
 ' Any other error, or error 62 with an unexpected KEYWORD, falls through to the message box and
-' ends the export.
-L9:     If KEYWORD = 1 And Err.Number = 62 Then FileClose(2) : Resume L0
+' ends the export. Mono reports the end of file as error 5, so it is taken by its exception.
+L9:     If TypeOf Err.GetException() Is IO.EndOfStreamException Then Err.Number = 62
+        If KEYWORD = 1 And Err.Number = 62 Then FileClose(2) : Resume L0
         If KEYWORD = 2 And Err.Number = 62 Then FileClose(2) : Resume L1
         If KEYWORD = 3 And Err.Number = 62 Then FileClose(2) : Resume L2
         If KEYWORD = 4 And Err.Number = 62 Then FileClose(2) : Resume L3
@@ -1270,14 +1271,14 @@ L9:     If KEYWORD = 1 And Err.Number = 62 Then FileClose(2) : Resume L0
             PrintLine(1, "  6")
             PrintLine(1, "PHANTOM")
         End If
-        PrintLine(1, "100")
-        PrintLine(1, "AcDbLine")
         If MJLC <> "" Then
             L = 48
             PrintLine(1, L)
             PrintLine(1, MJLC)
         End If
         MJLC = ""
+        PrintLine(1, "100")
+        PrintLine(1, "AcDbLine")
         For L = 1 To 3
             PrintLine(1, L * 10)
             PrintLine(1, CStr(LINECOD(1, L)))
