@@ -327,8 +327,8 @@ ERX:
                 SPROP(J, JJ) = datain(I, JJ).Text
             Next JJ
         Next I
-        ' KGOUSEI is only assigned when the principal-stress formula is chosen.
-        If RadioButton2.Checked = True Then KGOUSEI = 1
+        ' KGOUSEI: 1 = principal stress, 0 = Mises.
+        If RadioButton2.Checked = True Then KGOUSEI = 1 Else KGOUSEI = 0
         ' 応力計算を書き出す
         On Error GoTo ERX
         ' Overwrites the same file read in Load, in the same field order. On a write error, the

@@ -28,6 +28,7 @@ Public Class KY_XX
     Dim S1 As Single
     Dim FC As Single
     Dim FB As Single
+    Dim AA, A1, A2, A3, A4, A5, A6, HAyx, SIP As Single
     Dim DX As Object
     Dim X22 As Object
     Dim X45 As Object
@@ -273,7 +274,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
     End Sub
     '
     Sub MATBOX()
-        Dim LN, HA, HMY, BF, Y3, Y5, SS1, SS2, SS3, SS4, A1, A2, A3, A4, A5, AA, AX, HAyx As Object
+        Dim LN, HA, HMY, BF, Y3, Y5, SS1, SS2, SS3, SS4 As Object
         LN = Len(MJ)
         MJ = MJ.Substring(2, LN - 2)
         LN = Len(MJ)
@@ -340,15 +341,15 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         AA = B1 * T2 * (H1 - H4 - T2 / 2) + (H1 - H4 - T2) * T1
         A1 = B1 * T2 * (H1 - H4 - T2 / 2)
         A2 = B1 * T3 * (H4 - T3 / 2)
+        HAyx = ((B3 * T1 / T2 + HA) * HA) / ((2 * HA) + (B3 * T1 * (1 / T2 + 1 / T3)))
         A3 = 0.125 * B1 ^ 2 * T2 + (0.5 * B3 * (HA - HAyx) * T1)
         A4 = 0.125 * B1 ^ 2 * T3 + (0.5 * B3 * HAyx * T1)
         A5 = (0.5 * B3 * (HA - HAyx) * T1)
-        HAyx = ((B3 * T1 / T2 + HA) * HA) / ((2 * HA) + (B3 * T1 * (1 / T2 + 1 / T3)))
-        AX = (0.5 * B3 * HAyx * T1)
+        A6 = (0.5 * B3 * HAyx * T1)
     End Sub
     '
     Sub MATPIPE()
-        Dim LN, D1, D2, DY, AK, AKS, SJB As Object
+        Dim LN, D1, D2, DY, AK, SJB As Object
         LN = Len(MJ)
         MJ = MJ.Substring(2, LN - 2)
         LN = Len(MJ)
@@ -362,7 +363,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         DY = DX - D2
         SA = PAI * D2 * (D1 - D2)
         AK = (3 * (DX ^ 2 + DY ^ 2) * SA) / (4 * (DX ^ 2 + DX * DY + DY ^ 2))
-        AKS = AK
+        SIP = AK
         ' Polar moment is twice the bending moment of inertia for a ring.
         SJ = (PAI / 2) * (DX ^ 4 - DY ^ 4)
         SIY = (PAI / 4) * (DX ^ 4 - DY ^ 4)
@@ -442,7 +443,6 @@ SUBEND: If (Err.Number = 6) Then Resume Next
     End Sub
     '
     Sub KYBOX()
-        Dim AA, A1, A2, A3, A4, A5, A6, HAyx As Object
         SGA = AXIAL(J) / SA
         ' page 1
         SGMY(1) = BENDY(J) / (-SIY / (H1 - H4))
@@ -558,7 +558,6 @@ SUBEND: If (Err.Number = 6) Then Resume Next
     End Sub
     '
     Sub KYPIPE()
-        Dim SIP As Object
         SGA = AXIAL(J) / SA
         ' page 1
         SGTY(1) = SHEAY(J) / SIP
