@@ -1,0 +1,55 @@
+Public Class KYTests
+    ' Calculates as MAINMENU's 計算実行 does (YCHECK, then KEISAN's 実行), then selects the stress
+    ' extremes of both sections as 応力極値選択実行 does (KY_00, whose OK runs KY_XX).
+    Private Function Extremes(principal As Boolean, Optional calculate As Boolean = True) As String()
+        If calculate Then
+            LoadModel(Sample("frame.MRX"))
+            Dim y As New YCHECK
+            y.ShowDialog()
+            KEYWORD = 0
+            Dim k As New KEISAN
+            k.Show()
+            Invoke(k, "Button1_Click", k.Button1, EventArgs.Empty)
+            k.Close()
+        End If
+        Dim f As New KY_00
+        f.Show()
+        f.CheckBox1.Checked = True
+        f.CheckBox2.Checked = True
+        f.RadioButton1.Checked = Not principal
+        f.RadioButton2.Checked = principal
+        Invoke(f, "OK_Click", f.OK, EventArgs.Empty)
+        Return IO.File.ReadAllLines(DRX & ".KYT")
+    End Function
+
+    ' The columns of pipe point 5 of member 2 at x = 0 (the beam's root): shear V = 10 + 0.05 * 400,
+    ' torsion T = 500; σT is 0 there.
+    Private Function Point5(kyt As String()) As String()
+        Dim i = Array.IndexOf(kyt, "[部材No, 2   x= 0 ]")
+        Return kyt(i + 5).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
+    <Fact>
+    Public Sub BoxAndPipeStressesAreFiniteAndMatchHand()
+        Dim kyt = Extremes(False)
+        Assert.DoesNotContain(kyt, Function(s) s.Contains("Infinity") Or s.Contains("NaN"))
+        ' σS = V / (3/4 (R²+r²) A / (R²+Rr+r²)) + T R / J, R = 10.815, r = 9.995: 1.1181 + 0.9303
+        Assert.Equal(2.048, Val(Point5(kyt)(8)), 3)
+    End Sub
+
+    <Fact>
+    Public Sub MisesAfterPrincipalGivesMises()
+        Assert.Equal(2.048, Val(Point5(Extremes(True))(9)), 3)
+        ' √(σT² + 3σS²) = √3 * 2.048
+        Assert.Equal(3.548, Val(Point5(Extremes(False, False))(9)), 3)
+    End Sub
+
+    <Fact>
+    Public Sub PrintkyShowsTheKyt()
+        Dim kyt = Extremes(False)
+        Dim f As New PRINTKY
+        f.Show()
+        Assert.Equal(kyt, f.TextBox1.Lines.Take(kyt.Length))
+        f.Close()
+    End Sub
+End Class

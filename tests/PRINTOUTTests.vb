@@ -1,0 +1,48 @@
+Public Class PRINTOUTTests
+    ' Calculates as MAINMENU's 計算実行 does: YCHECK, then KEISAN's 実行.
+    Private Sub Calculate(file As String)
+        LoadModel(file)
+        Dim y As New YCHECK
+        y.ShowDialog()
+        y.Dispose()
+        KEYWORD = 0
+        Dim k As New KEISAN
+        k.Show()
+        k.RadioButton2.Checked = True
+        Invoke(k, "Button1_Click", k.Button1, EventArgs.Empty)
+        k.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ShowsTxtAndNoDocBeforeCalculation()
+        Dim file = Sample("cantilever.MRX")
+        LoadModel(file)
+        Dim f As New PRINTOUT
+        f.Show()
+        Assert.True(IO.File.Exists(Path.ChangeExtension(file, ".TXT")))
+        Assert.Contains("ﾌｧｲﾙ名 = cantilever", f.TextBox1.Text)
+        Assert.False(f.RadioButton2.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ShowsDocAndPrintsItOverAllPages()
+        Calculate(Sample("cantilever.MRX"))
+        Dim f As New PRINTOUT
+        f.Show()
+        f.RadioButton2.Checked = True
+        Assert.Contains("-7.18681", f.TextBox1.Text)   ' tip w -0.71868 in the exponent format chosen
+        Dim g = Drawing.Graphics.FromImage(New Drawing.Bitmap(850, 1100))
+        Dim perPage = Math.Floor(300 / New Drawing.Font(Drawing.FontFamily.GenericMonospace, 6.5!).GetHeight(g))
+        Dim pages = 0
+        Dim e As Drawing.Printing.PrintPageEventArgs
+        Do
+            e = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(100, 100, 650, 300), New Drawing.Rectangle(0, 0, 850, 1100), Nothing)
+            Invoke(f, "PrintDocument1_PrintPage", f.PrintDocument1, e)
+            pages += 1
+        Loop While e.HasMorePages
+        Assert.Equal(CInt(Math.Ceiling(f.TextBox1.Lines.Length / perPage)), pages)
+        Assert.True(pages > 1)
+        f.Close()
+    End Sub
+End Class
