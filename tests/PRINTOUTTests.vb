@@ -33,11 +33,11 @@ Public Class PRINTOUTTests
         f.RadioButton2.Checked = True
         Assert.Contains("-7.18681", f.TextBox1.Text)   ' tip w -0.71868 in the exponent format chosen
         Dim g = Drawing.Graphics.FromImage(New Drawing.Bitmap(850, 1100))
-        Dim perPage = Math.Floor(300 / New Drawing.Font(Drawing.FontFamily.GenericMonospace, 6.5!).GetHeight(g))
+        Dim perPage = Math.Floor(310 * 0.72 / 8)   ' 8-point lines in a 3.1-inch margin box
         Dim pages = 0
         Dim e As Drawing.Printing.PrintPageEventArgs
         Do
-            e = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(100, 100, 650, 300), New Drawing.Rectangle(0, 0, 850, 1100), Nothing)
+            e = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(100, 100, 650, 310), New Drawing.Rectangle(0, 0, 850, 1100), Nothing)
             Invoke(f, "PrintDocument1_PrintPage", f.PrintDocument1, e)
             pages += 1
         Loop While e.HasMorePages
