@@ -33,7 +33,7 @@ Public Class PRINTOUTTests
         f.RadioButton2.Checked = True
         Assert.Contains("-7.18681", f.TextBox1.Text)   ' tip w -0.71868 in the exponent format chosen
         Dim g = Drawing.Graphics.FromImage(New Drawing.Bitmap(850, 1100))
-        Dim perPage = Math.Floor(310 * 0.72 / 8)   ' 8-point lines in a 3.1-inch margin box
+        Dim perPage = Math.Floor(310 * 0.72 / (6.5 * 1.25))   ' 6.5-point type, 1.25 line pitch, 3.1-inch margin box
         Dim pages = 0
         Dim e As Drawing.Printing.PrintPageEventArgs
         Do
