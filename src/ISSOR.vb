@@ -277,13 +277,16 @@ Public Class ISSOR
                 If SMAX < 0 Then
                     LNODS(I, 1) = JJ
                     LNODS(I, 2) = II
-                    ' On reversal the two end values swap and change sign, so (a, b) becomes (-b,
-                    ' -a).
+                    ' On reversal the two end values swap. Local z turns over with the member, so
+                    ' its values also change sign, (a, b) becomes (-b, -a); local y keeps its way.
                     For K = 1 To NLOAD
                         If I = LLOAD(K) Then
                             SJ = VLOAD(K, 1)
                             VLOAD(K, 1) = -VLOAD(K, 2)
                             VLOAD(K, 2) = -SJ
+                            SJ = VLOAD(K, 3)
+                            VLOAD(K, 3) = VLOAD(K, 4)
+                            VLOAD(K, 4) = SJ
                         End If
                     Next K
                     ' JO keeps a copy because the start and end halves of LCODE overwrite each

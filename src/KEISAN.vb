@@ -47,7 +47,7 @@ Partial Public Class KEISAN
         Dim FLEST, IFIX, GUNIT, FLGRA
         Dim FRM As TXTOUT
         Dim FLREN, FLCOD, FLTST, FLWRK
-        Dim SGN
+        Dim SGN, KEYW
         Dim IROW, IEROW, IBASE, ICOLG, IADR, IECOL, JBASE As Integer
         Dim NDIV, BANDO, ICODE, KROW, KPOS, IFR, IEND, IGV, IEQ, IDIAG, IPOS1, IPOS2
         Dim KD, NODEB, KP, KPOS2, NODEA, IGW, IROW1, IROW2, IOFS
@@ -549,12 +549,6 @@ Partial Public Class KEISAN
                     Next J
                 Next I
             Else
-                If Not (CUTLE(IELEM) > 0) Then
-                    NCUT = NCUTP(IELEM)
-                    ' Only a zero section spacing is filled here; the spacing is re-read from the
-                    ' input at the end.
-                    CUTLE(IELEM) = ELEN / (NCUT - 1)
-                End If
                 CU(1) = (X2 - X1) / ELEN
                 CU(2) = (Y2 - Y1) / ELEN
                 CU(3) = (Z2 - Z1) / ELEN
@@ -694,7 +688,8 @@ Partial Public Class KEISAN
                     Next I
                 End If
                 ' Releasing a rotation turns the bending in that plane into the 3EI form for one
-                ' pinned end, before its row and column are removed.
+                ' pinned end, before its row and column are removed. Released at both ends, the
+                ' member keeps no bending in that plane.
                 If LCODE(IELEM, 5) = 1 Then
                     ESTIF(3, 3) = 3 * EIY / ELEN3
                     ESTIF(9, 3) = -3 * EIY / ELEN3
@@ -744,6 +739,7 @@ Partial Public Class KEISAN
                     Next I
                 End If
                 If LCODE(IELEM, 11) = 1 Then
+                    If LCODE(IELEM, 5) = 1 Then EIY = 0
                     ESTIF(3, 3) = 3 * EIY / ELEN3
                     ESTIF(5, 3) = -3 * EIY / ELEN2
                     ESTIF(5, 5) = 3 * EIY / ELEN
@@ -756,6 +752,7 @@ Partial Public Class KEISAN
                     Next I
                 End If
                 If LCODE(IELEM, 12) = 1 Then
+                    If LCODE(IELEM, 6) = 1 Then EIZ = 0
                     ESTIF(2, 2) = 3 * EIZ / ELEN3
                     ESTIF(6, 2) = 3 * EIZ / ELEN2
                     ESTIF(6, 6) = 3 * EIZ / ELEN
@@ -1160,9 +1157,14 @@ Partial Public Class KEISAN
             Else
                 ' The number of divisions is the length divided by the spacing, rounded up; the
                 ' last section is clamped to the end. For example, L=5 with spacing 2 gives
-                ' sections at 0, 2, 4 and 5.
-                NDIV = -Int(-ELEN / CUTLE(IELEM))
-                CUTL = CUTLE(IELEM)
+                ' sections at 0, 2, 4 and 5. A zero spacing spreads the NCUTP points evenly.
+                If CUTLE(IELEM) > 0 Then
+                    NDIV = -Int(-ELEN / CUTLE(IELEM))
+                    CUTL = CUTLE(IELEM)
+                Else
+                    NDIV = NCUTP(IELEM) - 1
+                    CUTL = ELEN / NDIV
+                End If
                 NCUT = NDIV + 1
                 If NLOAD <> 0 Then
                     For ILOAD = 1 To NLOAD
@@ -1416,7 +1418,7 @@ Partial Public Class KEISAN
             Else
                 For I = 1 To 6
                     Print(1, ASDIS(LPOSI + I))
-                    If ASDIS(LPOSI + I) > 10000 Then KEYWORD = 4
+                    If Math.Abs(ASDIS(LPOSI + I)) > 10000 Then KEYWORD = 4
                 Next I
             End If
             PrintLine(1, SPC(0))
@@ -1473,7 +1475,7 @@ Partial Public Class KEISAN
         End If
 
         ' Restores the input numbering, geometry and loads so other screens see the model as
-        ' entered. This also resets CUTLE values filled during the run.
+        ' entered.
         NPOIN = NPOIN + NCOUNT
         FileOpen(1, FL0, OpenMode.Input)
         Input(1, MJ)
@@ -1576,11 +1578,14 @@ Partial Public Class KEISAN
             Else
                 KEYWORDT = 2
             End If
+            ' TXTOUT uses KEYWORD for its own formats, so the flag 4 for large displacements is
+            ' kept in KEYW for the check below.
+            KEYW = KEYWORD
             FRM = New TXTOUT
             FRM.ShowDialog()
             FRM.Dispose()
             KEYWORDT = 0
-            If KEYWORD = 4 Then MsgBox("計 算 終 了 !" & vbCrLf & "変位が大きすぎです！？", MsgBoxStyle.OkOnly)
+            If KEYW = 4 Then MsgBox("計 算 終 了 !" & vbCrLf & "変位が大きすぎです！？", MsgBoxStyle.OkOnly)
             Button2.Focus()
             Label7.Text = "計算結果について" & vbCrLf & " " & vbCrLf & "【許容軸応力】…細長比〔座屈長さ／対象断面二次半径〕" & vbCrLf & "　座屈長さは補剛区間長さを自動算出しています【座屈長=0】" & vbCrLf & "　座屈長さを指定する場合はオプション①から【座屈長】入力。" & vbCrLf & "↑任意・要チェック。" & vbCrLf & "【許容曲げ応力】…デフォルト(既定)値は…fb=F/1.5" & vbCrLf & "　横座屈は未対応(保留)" & vbCrLf & "----------------------- "
         End If

@@ -561,7 +561,7 @@ Public Class ZUKEI
                                     EX2 = IXP4 - 5 * FSCALE
                                     EY2 = IYP4 - 5 * FSCALE
                                 End If
-                                JUMP1461()
+                                JUMP1461(EX1, EY1, EX2, EY2)
                             Case 5
                                 IRMH = Math.Abs((D1 / FMMAX) * FMGRMAX)
                                 IRMW = IRMH
@@ -582,7 +582,7 @@ Public Class ZUKEI
                                     EX2 = IXP4 - 6 * FSCALE
                                     EY2 = IYP4 - 2 * FSCALE
                                 End If
-                                JUMP1461()
+                                JUMP1461(EX1, EY1, EX2, EY2)
                             Case 6
                                 IRMW = Math.Abs((D1 / FMMAX) * FMGRMAX)
                                 IRMH = IRMW * 0.5
@@ -593,7 +593,7 @@ Public Class ZUKEI
                                 EX1 = IXP4 + 3 * FSCALE
                                 EY1 = IYP4 - 6 * FSCALE
                                 EX2 = IXP4 + 5 * FSCALE
-                                EY2 = IYP4 * FSCALE
+                                EY2 = IYP4
                                 If D1 < 0 Then
                                 Else
                                     IXP4 = IXP + (C * Math.Cos(ER))
@@ -603,7 +603,7 @@ Public Class ZUKEI
                                     EX2 = IXP4 - 5 * FSCALE
                                     EY2 = IYP4
                                 End If
-                                JUMP1461()
+                                JUMP1461(EX1, EY1, EX2, EY2)
                         End Select
                     End If
                 Next
@@ -624,13 +624,12 @@ Public Class ZUKEI
 
     ''' <summary>
     ''' Draws a moment arc in a box of IRMW by IRMH set around the node. A zero width or height is
-    ''' drawn at a size of 5.
+    ''' drawn at a size of 5. The arrowhead strokes go from (IXP4, IYP4) to the caller's points.
     ''' </summary>
-    Private Sub JUMP1461()
+    Private Sub JUMP1461(ByVal XA1 As Object, ByVal YA1 As Object, ByVal E1 As Object, ByVal E2 As Object)
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
-        Dim XA1, YA1 As Object
-        Dim S1, E1 As Object
-        Dim S2, E2 As Object
+        Dim S1 As Object
+        Dim S2 As Object
         S1 = IXP - (IRMW / 2)
         S2 = IYP - (IRMH / 2)
         If IRMW = 0 Or IRMH = 0 Then
