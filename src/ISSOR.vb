@@ -303,9 +303,7 @@ Public Class ISSOR
                 End If
             Next I
         End If
-        ' The form is hidden rather than closed, so the checkbox choices carry over to the next
-        ' showing.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -328,6 +326,6 @@ Public Class ISSOR
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -55,4 +55,23 @@ Public Class DXFINTests
         Assert.Equal("SAMPLE", IO.File.ReadAllLines(saved)(0))
         Assert.Equal(drawing, IO.File.ReadAllText(file))
     End Sub
+
+    <Fact>
+    Public Sub SortAfterImportLeavesMainWindowUsable()
+        Dim clicker As New Timer With {.Interval = 200}
+        AddHandler clicker.Tick, Sub()
+                                     For Each f In Application.OpenForms.OfType(Of ISSOR).ToList()
+                                         f.Button1.PerformClick()
+                                     Next
+                                 End Sub
+        clicker.Start()
+        Replies.Enqueue(MsgBoxResult.Yes)
+        Import(Sample("SAMPLE.DXF"))
+        clicker.Stop()
+        Assert.Equal(3, NELEM)
+        ' Mono disables the other windows while a dialog is modal; its window system tells whether
+        ' the main window took input again.
+        Dim xplat = Type.GetType("System.Windows.Forms.XplatUI, System.Windows.Forms")
+        Assert.True(CBool(xplat.GetMethod("IsEnabled", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Nothing, {Main.Handle})))
+    End Sub
 End Class
