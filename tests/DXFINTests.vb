@@ -58,16 +58,9 @@ Public Class DXFINTests
 
     <Fact>
     Public Sub SortAfterImportLeavesMainWindowUsable()
-        Dim clicker As New Timer With {.Interval = 200}
-        AddHandler clicker.Tick, Sub()
-                                     For Each f In Application.OpenForms.OfType(Of ISSOR).ToList()
-                                         f.Button1.PerformClick()
-                                     Next
-                                 End Sub
-        clicker.Start()
+        OnModal(Of ISSOR)(Sub(f) f.Button1.PerformClick())
         Replies.Enqueue(MsgBoxResult.Yes)
         Import(Sample("SAMPLE.DXF"))
-        clicker.Stop()
         Assert.Equal(3, NELEM)
         ' Mono disables the other windows while a dialog is modal; its window system tells whether
         ' the main window took input again.

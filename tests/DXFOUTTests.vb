@@ -51,12 +51,7 @@ Public Class DXFOUTTests
     <Fact>
     Public Sub ResultDrawingHoldsSupportLoadAndDisplacement()
         LoadModel(Sample("frame.MRX"))
-        Dim y As New YCHECK
-        y.ShowDialog()
-        y.Dispose()
-        Dim k As New KEISAN
-        Invoke(k, "Button1_Click", k, EventArgs.Empty)
-        k.Dispose()
+        Calculate()
         Messages.Clear()
         Dim lines = File.ReadAllLines(Export("Button2_Click", "frame-DO.DXF"))
         Assert.Empty(Messages)

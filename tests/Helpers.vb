@@ -67,4 +67,31 @@ Public Module Helpers
         f.ShowDialog()
         f.Dispose()
     End Sub
+
+    ' Calculates the loaded model as the main window's 計算実行 does: YCHECK (its warning 4 lets
+    ' the calculation go on), then KEISAN's 実行; exponent picks the 指数表示 report format.
+    Public Sub Calculate(Optional exponent As Boolean = False)
+        Dim y As New YCHECK
+        y.ShowDialog()
+        y.Dispose()
+        If KEYWORD = 4 Then KEYWORD = 0
+        Dim k As New KEISAN
+        k.Show()
+        If exponent Then k.RadioButton2.Checked = True
+        Invoke(k, "Button1_Click", k.Button1, EventArgs.Empty)
+        k.Close()
+    End Sub
+
+    ' Acts on the next modal form of type T once it is shown.
+    Public Sub OnModal(Of T As Form)(act As Action(Of T))
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim m = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If m Is Nothing OrElse Not m.Visible Then Exit Sub
+                                tm.Stop()
+                                act(m)
+                                tm.Dispose()
+                            End Sub
+        tm.Start()
+    End Sub
 End Module

@@ -4,13 +4,7 @@ Public Class KYTests
     Private Function Extremes(principal As Boolean, Optional calculate As Boolean = True) As String()
         If calculate Then
             LoadModel(Sample("frame.MRX"))
-            Dim y As New YCHECK
-            y.ShowDialog()
-            KEYWORD = 0
-            Dim k As New KEISAN
-            k.Show()
-            Invoke(k, "Button1_Click", k.Button1, EventArgs.Empty)
-            k.Close()
+            Helpers.Calculate()
         End If
         Dim f As New KY_00
         f.Show()

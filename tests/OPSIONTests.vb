@@ -30,30 +30,10 @@ Public Class OPSIONTests
         Assert.Equal("X", seen)
         Assert.Equal(250.0F, ZAKTL(1))
 
-        ' As CMDR1 does: YCHECK, then KEISAN's 実行.
-        Dim y As New YCHECK
-        y.ShowDialog()
-        y.Dispose()
-        Dim k As New KEISAN
-        k.Show()
-        Invoke(k, "Button1_Click", k.Button1, EventArgs.Empty)
-        k.Close()
+        Calculate()
         Dim report = System.IO.File.ReadAllLines(Path.ChangeExtension(file, ".TXT"))
         Dim head = Array.FindIndex(report, Function(s) s.Contains("座屈長さ"))
         Assert.True(head > 0)
         Assert.EndsWith(" 250", report(head + 1).TrimEnd())
-    End Sub
-
-    ' Acts on the next modal form of type T once it is shown.
-    Private Sub OnModal(Of T As Form)(act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim m = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                If m Is Nothing OrElse Not m.Visible Then Exit Sub
-                                tm.Stop()
-                                act(m)
-                                tm.Dispose()
-                            End Sub
-        tm.Start()
     End Sub
 End Class

@@ -1,18 +1,4 @@
 Public Class PRINTOUTTests
-    ' Calculates as MAINMENU's 計算実行 does: YCHECK, then KEISAN's 実行.
-    Private Sub Calculate(file As String)
-        LoadModel(file)
-        Dim y As New YCHECK
-        y.ShowDialog()
-        y.Dispose()
-        KEYWORD = 0
-        Dim k As New KEISAN
-        k.Show()
-        k.RadioButton2.Checked = True
-        Invoke(k, "Button1_Click", k.Button1, EventArgs.Empty)
-        k.Close()
-    End Sub
-
     <Fact>
     Public Sub ShowsTxtAndNoDocBeforeCalculation()
         Dim file = Sample("cantilever.MRX")
@@ -27,7 +13,8 @@ Public Class PRINTOUTTests
 
     <Fact>
     Public Sub ShowsDocAndPrintsItOverAllPages()
-        Calculate(Sample("cantilever.MRX"))
+        LoadModel(Sample("cantilever.MRX"))
+        Calculate(True)
         Dim f As New PRINTOUT
         f.Show()
         f.RadioButton2.Checked = True
