@@ -1116,7 +1116,7 @@ L7:     NN = 721
             SUBTEXT2()              'ﾌｧｲﾙ名
 
             '------------------------------------------------INFOMT  MATERIAL
-            If OUTMT Then
+            If OUTMT And GMMAX <> 0 Then
                 ' This uses the same scaling as LLP1: the largest value GMMAX is drawn MTMAX *
                 ' DIMSCALE long.
                 MTLAS = MTMAX * DIMSCALE / GMMAX / DXFSCALE     'U.L=1

@@ -346,6 +346,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
         ReDim YCODLB(NELEM)
         ReDim YCODPB(NELEM, 3)
         ReDim CUTLEB(NELEM)
+        ReDim NCUTPB(NELEM)
         ReDim LCODEB(NELEM, 12)
         ReDim WGRAVB(NELEM)
         ReDim ZAKTLB(NELEM)
@@ -359,6 +360,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
                 YCODPB(I, J) = YCODP(I, J)
             Next J
             CUTLEB(I) = CUTLE(I)
+            NCUTPB(I) = NCUTP(I)
             WGRAVB(I) = WGRAV(I)
             For J = 1 To 12
                 LCODEB(I, J) = LCODE(I, J)
@@ -375,6 +377,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
         ReDim CUTLE(NELEM)
         ReDim LCODE(NELEM, 12)
         ReDim WGRAV(NELEM)
+        ReDim NCUTP(NELEM)
 
         ' The element in the focused row is removed and every later element moves up one.
         I0 = K + N
@@ -388,6 +391,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
                 YCODP(I, J) = YCODPB(I, J)
             Next J
             CUTLE(I) = CUTLEB(I)
+            NCUTP(I) = NCUTPB(I)
             WGRAV(I) = WGRAVB(I)
             For J = 1 To 12
                 LCODE(I, J) = LCODEB(I, J)
@@ -406,6 +410,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
                 YCODP(I, J) = YCODPB(I + 1, J)
             Next J
             CUTLE(I) = CUTLEB(I + 1)
+            NCUTP(I) = NCUTPB(I + 1)
             WGRAV(I) = WGRAVB(I + 1)
             For J = 1 To 12
                 LCODE(I, J) = LCODEB(I + 1, J)

@@ -500,6 +500,8 @@ Public Class INSET
 
         P1 = TextBox21.Text  '縦弾性係数（Ｅ）
         P2 = TextBox22.Text  '横弾性係数（Ｇ）
+        P3 = TextBox23.Text  'Ｆ値
+        P4 = TextBox24.Text  '許容引張応力
         P5 = TextBox25.Text  '許容応力度割増係数
 
         For I = 1 To NMATS
@@ -509,8 +511,7 @@ Public Class INSET
             If PROPS(I, 1) = 0 Then PROPS(I, 1) = P1 '追加材料に弾性係数をセット
             If PROPS(I, 2) = 0 Then PROPS(I, 2) = P2
             ' In a single-line If the statements after the colon are also conditional, so
-            ' PROPS(I,11) is set only when column 10 was zero. P3 and P4 are not reread from the
-            ' text boxes here. They keep the values from loading or the last unit switch.
+            ' PROPS(I,11) is set only when column 10 was zero.
             If PROPS(I, 10) = 0 Then PROPS(I, 10) = P3 : PROPS(I, 11) = P4
             If PROPS(I, 12) = 0 Then PROPS(I, 12) = P5
         Next I

@@ -28,7 +28,7 @@ Public Class KY_XX
     Dim S1 As Single
     Dim FC As Single
     Dim FB As Single
-    Dim AA, A1, A2, A3, A4, A5, A6, HAyx, SIP As Single
+    Dim AA, A1, A2, A3, A4, A5, A6, HAyx, HMY, SIP As Single
     Dim DX As Object
     Dim X22 As Object
     Dim X45 As Object
@@ -274,7 +274,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
     End Sub
     '
     Sub MATBOX()
-        Dim LN, HA, HMY, BF, Y3, Y5, SS1, SS2, SS3, SS4 As Object
+        Dim LN, HA, BF, Y3, Y5, SS1, SS2, SS3, SS4 As Object
         LN = Len(MJ)
         MJ = MJ.Substring(2, LN - 2)
         LN = Len(MJ)
@@ -338,7 +338,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         SIZ = (1 / 12) * B1 ^ 3 * (T2 + T3) + (1 / 6) * HA * T1 ^ 3 + 0.5 * B3 ^ 2 * HA * T1
         SIY = (1 / 12) * ((B1 * H1 ^ 3) - ((B1 - 2 * T1) * HA ^ 3)) + (0.5 * H1 - H4) ^ 2 * B1 * H1
         SIY = SIY - ((0.5 * HA + T3 - H4) ^ 2 * (B1 - 2 * T1) * HA)
-        AA = B1 * T2 * (H1 - H4 - T2 / 2) + (H1 - H4 - T2) * T1
+        AA = B1 * T2 * (H1 - H4 - T2 / 2) + (H1 - H4 - T2) ^ 2 * T1
         A1 = B1 * T2 * (H1 - H4 - T2 / 2)
         A2 = B1 * T3 * (H4 - T3 / 2)
         HAyx = ((B3 * T1 / T2 + HA) * HA) / ((2 * HA) + (B3 * T1 * (1 / T2 + 1 / T3)))
@@ -467,7 +467,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         'page 5
         SGTZ(5) = SHEAZ(J) / ((2 * T1 * SIY) / AA)
         ' Torsional shear uses the closed-section shear flow T / (2·A·t) with wall thickness T1.
-        SGTX(5) = TORTX(J) / (-2 * HAyx * B3 * T1)
+        SGTX(5) = TORTX(J) / (-2 * HMY * B3 * T1)
         SGMZ(5) = BENDZ(J) / (-2 * SIZ / B2)
         TSGT(5) = SGA + SGMZ(5)
         TSGS(5) = SGTZ(5) + SGTX(5)
@@ -477,7 +477,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         TSGP(5) = P
         'page 6
         SGTZ(6) = SHEAZ(J) / ((2 * T1 * SIY) / AA)
-        SGTX(6) = TORTX(J) / (2 * HAyx * B3 * T1)
+        SGTX(6) = TORTX(J) / (2 * HMY * B3 * T1)
         SGMZ(6) = BENDZ(J) / (2 * SIZ / B2)
         TSGT(6) = SGA + SGMZ(6)
         TSGS(6) = SGTZ(6) + SGTX(6)
@@ -487,7 +487,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         TSGP(6) = P
         'page 7
         SGTY(7) = SHEAY(J) / ((T2 * SIZ) / A1)
-        SGTX(7) = TORTX(J) / (2 * HAyx * B3 * T2)
+        SGTX(7) = TORTX(J) / (2 * HMY * B3 * T2)
         SGMY(7) = BENDY(J) / (-SIY / (H1 - H4))
         TSGT(7) = SGA + SGMY(7)
         TSGS(7) = SGTY(7) + SGTX(7)
@@ -497,7 +497,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         TSGP(7) = P
         'page 8
         SGTY(8) = SHEAY(J) / ((T3 * SIZ) / A2)
-        SGTX(8) = TORTX(J) / (-2 * HAyx * B3 * T3)
+        SGTX(8) = TORTX(J) / (-2 * HMY * B3 * T3)
         SGMY(8) = BENDY(J) / (SIY / H4)
         TSGT(8) = SGA + SGMY(8)
         TSGS(8) = SGTY(8) + SGTX(8)
@@ -510,7 +510,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         ' Points 9–12 are the web-flange junctions, where shear from both axes and torsion add
         ' using thickness T4.
         SGTY(9) = SHEAY(J) / ((-T4 * SIZ) / A4)
-        SGTX(9) = TORTX(J) / (-2 * HAyx * B3 * T4)
+        SGTX(9) = TORTX(J) / (-2 * HMY * B3 * T4)
         SGMZ(9) = BENDZ(J) / (-2 * SIZ / B2)
         SGMY(9) = BENDY(J) / (-SIY / (H1 - H4 - T2))
         TSGT(9) = SGA + SGMZ(9) + SGMY(9)
@@ -522,7 +522,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         'page 10
         SGTZ(10) = SHEAZ(J) / ((2 * T4 * SIY) / A5)
         SGTY(10) = SHEAY(J) / ((T4 * SIZ) / A6)
-        SGTX(10) = TORTX(J) / (-2 * HAyx * B3 * T4)
+        SGTX(10) = TORTX(J) / (-2 * HMY * B3 * T4)
         SGMZ(10) = BENDZ(J) / (-2 * SIZ / B2)
         SGMY(10) = BENDY(J) / (SIY / (H4 - T3))
         TSGT(10) = SGA + SGMZ(10) + SGMY(10)
@@ -534,7 +534,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         'page 11
         SGTZ(11) = SHEAZ(J) / ((2 * T4 * SIY) / A5)
         SGTY(11) = SHEAY(J) / ((-T4 * SIZ) / A6)
-        SGTX(11) = TORTX(J) / (2 * HAyx * B3 * T4)
+        SGTX(11) = TORTX(J) / (2 * HMY * B3 * T4)
         SGMZ(11) = BENDZ(J) / (2 * SIZ / B2)
         SGMY(11) = BENDY(J) / (SIY / (H4 - T3))
         TSGT(11) = SGA + SGMZ(11) + SGMY(11)
@@ -546,7 +546,7 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         'page 12
         SGTZ(12) = SHEAZ(J) / ((2 * T4 * SIY) / A3)
         SGTY(12) = SHEAY(J) / ((T4 * SIZ) / A4)
-        SGTX(12) = TORTX(J) / (2 * HAyx * B3 * T4)
+        SGTX(12) = TORTX(J) / (2 * HMY * B3 * T4)
         SGMZ(12) = BENDZ(J) / (2 * SIZ / B2)
         SGMY(12) = BENDY(J) / (-SIY / (H1 - H4 - T2))
         TSGT(12) = SGA + SGMZ(12) + SGMY(12)

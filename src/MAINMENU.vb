@@ -426,7 +426,8 @@ Public Class MAINMENU
     Private Sub CMDF8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDF8.Click
         ' With no data there is nothing to save, so the program ends at once.
         If TITLEX = "" Or NPOIN = 0 Then
-            End
+            Me.Close()
+            Exit Sub
         End If
         If FL0 = "" Then
             FL0 = TITLEX & ".MRX"
@@ -436,12 +437,14 @@ Public Class MAINMENU
         If RC = 6 Then
             KEYWORD = 9
             frm_sv.ShowDialog()
-            End
+            Me.Close()
+            Exit Sub
         End If
         ' Cancel leaves the program running, so the frame is redrawn.
         Call DrawZukei()
         If RC = 7 Then
-            End
+            Me.Close()
+            Exit Sub
         End If
     End Sub
 

@@ -135,7 +135,7 @@ Partial Class OPSION
         Me.CheckBox3.Name = "CheckBox3"
         Me.CheckBox3.Size = New System.Drawing.Size(112, 16)
         Me.CheckBox3.TabIndex = 2
-        Me.CheckBox3.Text = "材料番号"
+        Me.CheckBox3.Text = "節点円"
         '
         'CheckBox4
         '

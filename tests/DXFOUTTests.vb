@@ -3,13 +3,14 @@ Public Class DXFOUTTests
 
     ' DXFOUT copies its templates from the program's folder, which under the test runner is the
     ' runner's own: the build puts them beside the tests, and they are copied there.
-    Private Function Export(button As String, name As String) As String
+    Private Function Export(button As String, name As String, Optional mz As Boolean = False) As String
         For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "DXF00*.DX0")
             File.Copy(f, Path.Combine(Application.StartupPath, Path.GetFileName(f)), True)
         Next
         Dim dxf = Path.Combine(DR0, name)
         FileNames.Enqueue(dxf)
         Dim m As New DXFOUT_MENU
+        m.RadioButton2.Checked = mz
         Invoke(m, button, m, EventArgs.Empty)
         m.Dispose()
         Return dxf
@@ -59,5 +60,16 @@ Public Class DXFOUTTests
         Assert.Equal(3, Count(lines, "CIRCLE", CLRB))      'support 111111: three circles
         Assert.True(Count(lines, "LINE", CLRL1) > 3)       'load outline and hatching
         Assert.Equal(NELEM, Count(lines, "LINE", CLRH))    'displaced members
+    End Sub
+
+    ' A plane frame has no Mz: the My/Mz = Mz moment figure is left out rather than drawn at NaN.
+    <Fact>
+    Public Sub MzDrawingOfPlaneFrameHoldsNoNaN()
+        LoadModel(Sample("portal.MRX"))
+        Calculate()
+        OUTMT = "True"
+        Dim lines = File.ReadAllLines(Export("Button2_Click", "portal-DO.DXF", True))
+        Assert.Equal("EOF", lines.Last())
+        Assert.DoesNotContain("NaN", lines)
     End Sub
 End Class

@@ -12,6 +12,20 @@ Public Class EditorSlipTests
         Assert.Equal(0, KEYWORD)
     End Sub
 
+    ' 新規作成 as the main window starts it: no title, no counts; t←→kN, then OK.
+    <Fact>
+    Public Sub NewModelSwitchedToKnStoresItsStrengths()
+        LoadModel(Sample("portal.MRX"))
+        TITLEX = "" : NPOIN = 0 : NELEM = 0 : NBOUN = 0 : NFORC = 0 : NLOAD = 0 : NMATS = 0
+        Dim f As New INSET
+        f.Show()
+        f.TextBox0.Text = "new"
+        f.TextBox1.Text = "2" : f.TextBox2.Text = "1" : f.TextBox3.Text = "1" : f.TextBox6.Text = "1"
+        Invoke(f, "NEWTON1_Click", f.NEWTON1, EventArgs.Empty)
+        Invoke(f, "Button1_Click", f.Button1, EventArgs.Empty)
+        Assert.Equal({20500.0F, 23.5F, 15.6F}, {PROPS(1, 1), PROPS(1, 10), PROPS(1, 11)})
+    End Sub
+
     <Fact>
     Public Sub NodalLoadRightOnLastCellScrolls()
         LoadModel(Sample("portal.MRX"))
@@ -43,6 +57,8 @@ Public Class EditorSlipTests
         Key(f, "TextBoxKD_KeyDown", f.TextBox5, Keys.F1)
         Assert.Equal({0, 2, 0, 5, 2}, NCUTP)
         Assert.Equal(3, LLOAD(1))
+        Key(f, "TextBoxKD_KeyDown", f.TextBox5, Keys.F6)
+        Assert.Equal({0, 2, 5, 2}, NCUTP)
     End Sub
 
     <Fact>

@@ -1,9 +1,9 @@
 Public Class KYTests
     ' Calculates as MAINMENU's 計算実行 does (YCHECK, then KEISAN's 実行), then selects the stress
     ' extremes of both sections as 応力極値選択実行 does (KY_00, whose OK runs KY_XX).
-    Private Function Extremes(principal As Boolean, Optional calculate As Boolean = True) As String()
+    Private Function Extremes(principal As Boolean, Optional calculate As Boolean = True, Optional model As String = "frame.MRX") As String()
         If calculate Then
-            LoadModel(Sample("frame.MRX"))
+            LoadModel(Sample(model))
             Helpers.Calculate()
         End If
         Dim f As New KY_00
@@ -18,10 +18,19 @@ Public Class KYTests
 
     ' The columns of pipe point 5 of member 2 at x = 0 (the beam's root): shear V = 10 + 0.05 * 400,
     ' torsion T = 500; σT is 0 there.
-    Private Function Point5(kyt As String()) As String()
-        Dim i = Array.IndexOf(kyt, "[部材No, 2   x= 0 ]")
+    Private Function Point5(kyt As String(), Optional member As Integer = 2) As String()
+        Dim i = Array.IndexOf(kyt, "[部材No, " & member & "   x= 0 ]")
         Return kyt(i + 5).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
     End Function
+
+    ' boxcant.MRX at the root, web point 5 on the neutral axis: τz = V Q / (I 2t) with
+    ' Q = 20·0.9·9.55 + 9.1²·0.9 = 246.43, τx = T / (2 A t) with A = 19.1 · 19.1.
+    <Fact>
+    Public Sub BoxWebShearAndTorsionMatchHand()
+        Dim p = Point5(Extremes(False, True, "boxcant.MRX"), 1)
+        Assert.Equal(0.3267, Math.Abs(Val(p(5))), 4)
+        Assert.Equal(0.1523, Math.Abs(Val(p(6))), 4)
+    End Sub
 
     <Fact>
     Public Sub BoxAndPipeStressesAreFiniteAndMatchHand()
