@@ -171,10 +171,12 @@ Public Class INBOU
                 MM = 9
                 OK.Focus()
             Case Keys.F1
+                L = K : Call KEYSUB2()
                 Call KEYSUBF1()
                 MM = 21
             Case Keys.F6
                 If NBOUN > 1 Then
+                    L = K : Call KEYSUB2()
                     Call KEYSUBF6()
                     MM = 26
                 End If
@@ -193,6 +195,7 @@ Public Class INBOU
         If MM > 20 And NBOUN >= 5 Then
             VScrollBar1.Maximum = NBOUN - 4
         End If
+        If MM > 20 Then VScrollBar1.Enabled = NBOUN > 5
     End Sub
 
     ''' <summary>
@@ -463,7 +466,7 @@ Err1:
 
     Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
         ' KEYSUB2 saves with the old K and then redraws at this new L.
-        L = VScrollBar1.Value
+        L = e.NewValue
         Call KEYSUB2()
     End Sub
 

@@ -170,11 +170,13 @@ Public Class INELE
                 OK.Focus()
 
             Case Keys.F1
+                L = K : KEYSUB2()
                 Call KEYSUBF1()
                 MM = 21
 
             Case Keys.F6
                 If NELEM > 1 Then
+                    L = K : KEYSUB2()
                     Call KEYSUBF6()
                     MM = 26
                 End If
@@ -192,6 +194,7 @@ Public Class INELE
         ' LargeChange is 2, so the highest value the user can scroll to is Maximum - 1 = NELEM
         ' - 5; for 12 elements Maximum is 8 and the last page shows elements 8 to 12.
         If MM > 20 And NELEM >= 5 Then VScrollBar1.Maximum = NELEM - 4
+        If MM > 20 Then VScrollBar1.Enabled = NELEM > 5
 
     End Sub
     ''' <summary>
@@ -438,17 +441,18 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
 
         KEYWORD = 0
         For I = 1 To NLOAD
-            ' Loads on the deleted element are cleared to 0 and flagged; loads on later
+            ' Loads on the deleted element are marked -1 and flagged; loads on later
             ' elements are renumbered down.
-            If LLOAD(I) = I0 Then LLOAD(I) = 0 : KEYWORD = 1
+            If LLOAD(I) = I0 Then LLOAD(I) = -1 : KEYWORD = 1
             If LLOAD(I) > I0 Then LLOAD(I) = LLOAD(I) - 1
         Next I
 
-        ' Once KEYWORD reaches 2 it stays, so every entry from the first cleared one on takes
-        ' the next entry's values, and the list shrinks by one.
-        If KEYWORD = 1 Then
+        ' Once KEYWORD reaches 2 it stays, so every entry from the first marked one on takes
+        ' the next entry's values, and the list shrinks by one; this repeats while a marked
+        ' entry remains.
+        Do While KEYWORD = 1
             For I = 1 To NLOAD - 1
-                If LLOAD(I) = 0 Then KEYWORD = 2
+                If LLOAD(I) = -1 Then KEYWORD = 2
                 If KEYWORD = 2 Then
                     LLOAD(I) = LLOAD(I + 1)
                     For J = 1 To 4
@@ -461,7 +465,10 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
             Next I
             NLOAD = NLOAD - 1
             KEYWORD = 0
-        End If
+            For I = 1 To NLOAD
+                If LLOAD(I) = -1 Then KEYWORD = 1
+            Next I
+        Loop
 
     End Sub
 
@@ -633,7 +640,7 @@ L0:         MsgBox("キャンセルします", MsgBoxStyle.OkOnly + MsgBoxStyle.
     End Sub
 
     Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
-        L = VScrollBar1.Value
+        L = e.NewValue
         Call KEYSUB2()
     End Sub
 End Class

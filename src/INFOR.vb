@@ -164,11 +164,12 @@ Public Class INFOR
                 MM = 9
                 OK.Focus()
             Case Keys.F1
+                L = K : Call KEYSUB2()
                 Call KEYSUBF1()
                 MM = 21  '表示
             Case Keys.F6    '常にエラー回避
                 ' Deletion needs at least two rows, so one row always remains.
-                If NFORC > 1 Then Call KEYSUBF6() : MM = 26  '表示
+                If NFORC > 1 Then L = K : Call KEYSUB2() : Call KEYSUBF6() : MM = 26  '表示
 
         End Select
 
@@ -184,6 +185,7 @@ Public Class INFOR
         If MM > 20 And NFORC >= 5 Then
             VScrollBar1.Maximum = NFORC - 4
         End If
+        If MM > 20 Then VScrollBar1.Enabled = NFORC > 5
     End Sub
     Private Sub KEYSUB2()
         On Error GoTo KEYSUB2_Error
@@ -424,7 +426,7 @@ OK_Click_Error:
 
     Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
         ' The rows on screen are saved under the old K in KEYSUB2 before the new view is drawn.
-        L = VScrollBar1.Value
+        L = e.NewValue
         Call KEYSUB2()
     End Sub 'スクロールバーの変化
 

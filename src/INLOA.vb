@@ -209,10 +209,10 @@ Public Class INLOA
                 OK.Focus()
 
             Case Keys.F1
-                KEYSUBF1() : MM = 21
+                L = K : KEYSUB2() : KEYSUBF1() : MM = 21
 
             Case Keys.F6
-                If NLOAD > 1 Then KEYSUBF6() : MM = 26
+                If NLOAD > 1 Then L = K : KEYSUB2() : KEYSUBF6() : MM = 26
 
         End Select
         ' MM 5 and 11 store the screen into the arrays at the old offset K, then redraw at L. MM
@@ -220,6 +220,7 @@ Public Class INLOA
         If MM = 5 Or MM = 11 Then KEYSUB2() : CType(sender, TextBox).SelectAll()
         If MM > 20 Then KEYSUB2X()
         If MM > 20 And NLOAD >= 5 Then VScrollBar1.Maximum = NLOAD - 4
+        If MM > 20 Then VScrollBar1.Enabled = NLOAD > 5
     End Sub
     Private Sub KEYSUB2()
         On Error GoTo 30
@@ -453,11 +454,11 @@ Public Class INLOA
                     icheck = LLOAD(I)
                     LLOAD(I) = LLOAD(J)
                     LLOAD(J) = icheck
-                    For K = 1 To 4
-                        icheck = VLOAD(I, K)
-                        VLOAD(I, K) = VLOAD(J, K)
-                        VLOAD(J, K) = icheck
-                    Next K
+                    For JJ = 1 To 4
+                        icheck = VLOAD(I, JJ)
+                        VLOAD(I, JJ) = VLOAD(J, JJ)
+                        VLOAD(J, JJ) = icheck
+                    Next JJ
                 End If
             Next J
         Next I
@@ -519,7 +520,7 @@ Public Class INLOA
 
     Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
         ' L must be set before KEYSUB2, whose redraw reads it.
-        L = VScrollBar1.Value
+        L = e.NewValue
         KEYSUB2()
     End Sub
 End Class

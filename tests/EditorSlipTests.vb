@@ -87,4 +87,73 @@ Public Class EditorSlipTests
         Assert.DoesNotContain("キャンセルします", Messages)
         Assert.Equal(3, LBOUN(3))
     End Sub
+
+    ' Edits typed on the shown page, then F1 or F6 pressed without scrolling first.
+    <Fact>
+    Public Sub InsertAndDeleteKeepEditsOnScreen()
+        LoadModel(Sample("portal.MRX"))
+        Dim e As New INELE
+        e.Show()
+        e.TextBox3.Text = "2"
+        Key(e, "TextBoxKD_KeyDown", e.TextBox5, Keys.F1)
+        Assert.Equal(2, LMATS(1))
+        e.TextBox11.Text = "1"
+        Key(e, "TextBoxKD_KeyDown", e.TextBox5, Keys.F6)
+        Assert.Equal({0, 2, 1, 1}, LMATS)
+        Dim f As New INFOR
+        f.Show()
+        f.TextBox11.Text = "5"
+        Key(f, "TextBoxKD_KeyDown", f.TextBox10, Keys.F1)
+        Assert.Equal(5.0F, FORCE(2, 1))
+        f.TextBox21.Text = "7"
+        Key(f, "TextBoxKD_KeyDown", f.TextBox10, Keys.F6)
+        Assert.Equal(7.0F, FORCE(1, 1))
+        Dim d As New INLOA
+        d.Show()
+        d.TextBox11.Text = "-0.05"
+        Key(d, "TextBoxKD_KeyDown", d.TextBox10, Keys.F1)
+        Assert.Equal(-0.05F, VLOAD(2, 1))
+        Dim b As New INBOU
+        b.Show()
+        b.TextBox11.Text = "0"
+        Key(b, "TextBoxKD_KeyDown", b.TextBox20, Keys.F1)
+        Assert.Equal(11111L, FIXED(1))
+    End Sub
+
+    ' The scroll bar raises Scroll before it takes the new value, as on a click in its track.
+    <Fact>
+    Public Sub ScrollDrawsTheBarsNewPosition()
+        LoadModel(Sample("portal.MRX"))
+        NBOUN = 8
+        ReDim LBOUN(8), FIXED(8), VFIXD(8, 6)
+        For I = 1 To 8 : LBOUN(I) = I Mod 4 + 1 : Next
+        Dim f As New INBOU
+        f.Show()
+        Invoke(f, "VScrollBar1_Scroll", f.VScrollBar1, New ScrollEventArgs(ScrollEventType.LargeIncrement, 0, 2))
+        Assert.Equal("3", f.Label11.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MemberDeleteDropsAllItsLoads()
+        LoadModel(Sample("portal.MRX"))
+        NLOAD = 3
+        ReDim LLOAD(3), VLOAD(3, 4), HLOAD(3, 2)
+        LLOAD(1) = 2 : LLOAD(2) = 3 : LLOAD(3) = 2
+        VLOAD(2, 1) = -0.03F
+        Dim f As New INELE
+        f.Show()
+        Key(f, "TextBoxKD_KeyDown", f.TextBox5, Keys.F6)
+        Assert.Equal(1, NLOAD)
+        Assert.Equal(2, LLOAD(1))
+        Assert.Equal(-0.03F, VLOAD(1, 1))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteKeepsTheOnlyMember()
+        LoadModel(Sample("cantilever.MRX"))
+        Dim f As New INELE
+        f.Show()
+        Key(f, "TextBoxKD_KeyDown", f.TextBox1, Keys.F6)
+        Assert.Equal(1, NELEM)
+    End Sub
 End Class
