@@ -40,6 +40,8 @@ Public Class IDLOAD
             Loop
             DR0 = DRX.Substring(0, (LL - M))
             DR1 = DR0
+            ' A file that cannot be read to the end goes to ERX, which closes it.
+            On Error GoTo ERX
             FileOpen(1, FL0, OpenMode.Input)
             MARIAN = 0
             TITLEX = LineInput(1)
@@ -151,6 +153,11 @@ Public Class IDLOAD
             FileClose(1)
             Me.Close()
         End If
+        Exit Sub
+ERX:
+        MsgBox("IDLOAD-キャンセルします！")
+        FileClose(1)
+        Me.Close()
     End Sub
 
 End Class

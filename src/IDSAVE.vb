@@ -80,11 +80,10 @@ name0:
             ' An empty member code is saved as "Y".
             If YCODL(I) = "" Then YCODL(I) = "Y"
             Print(1, YCODL(I)) : Print(1, ",")
-            If FL0 = "" Then '新規作成の場合は直前のモデルにならう
-            ElseIf YCODL(I) <> "W" Then
+            If YCODL(I) <> "W" Then
                 ' "X", "Y" and "Z" become 1, 2 and 3, so a 1 is written in that axis column and 0
-                ' in the other two. "W" writes its own three YCODP values instead. With no file
-                ' name nothing is written here.
+                ' in the other two. "W" writes its own three YCODP values instead. IDLOAD reads
+                ' these three values in every file, BACKUP.MRX included.
                 J = Asc(YCODL(I)) - 87
                 For K = 1 To 3
                     Dim M As Object = 0
@@ -146,6 +145,8 @@ name0:
                 PrintLine(1, MATER(I))
             End If
             For J = 1 To NPROP
+                ' An MRN file holds 12 properties (as IDLOAD reads it), so the 13th is left out.
+                If J = 13 And FL0 <> "" And UCase(Strings.Right(FL0, 3)) <> "MRX" Then Exit For
                 Print(1, PROPS(I, J))
             Next J
             PrintLine(1, SPC(0))

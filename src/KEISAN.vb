@@ -613,7 +613,8 @@ Partial Public Class KEISAN
                 For I = 1 To NEDOF
                     For J = 1 To NEDOF
                         Print(3, ZERO)
-                        Print(2, ZERO)
+                        ' ESTIFF holds the upper triangle only, as it is read back below.
+                        If J >= I Then Print(2, ZERO)
                     Next J
                 Next I
                 PrintLine(3, SPC(0))
@@ -847,7 +848,7 @@ Partial Public Class KEISAN
                 NOD1 = LNODS(IELEM, 1)
                 NOD2 = LNODS(IELEM, 2)
                 MATNO = LMATS(IELEM)
-                If NOD1 = 0 Or NOD2 = 0 Or MATNO = 0 Or ELEN = 0 Then GoTo 1090
+                If NOD1 = 0 Or NOD2 = 0 Or MATNO = 0 Or ELEN = 0 Then GoTo 1085
                 For IBLK = 1 To 3
                     IOFF = IBLK * 3
                     For IDIME = 1 To NDIME
@@ -880,9 +881,9 @@ Partial Public Class KEISAN
                         GLOAD(IGV) = GLOAD(IGV) + EFORC(IEV)
                     Next IDOF
                 Next INODE
+1085:
             Next ILOAD
         End If
-1090:
         FileClose(1)
 
         With Label6
@@ -1141,16 +1142,18 @@ Partial Public Class KEISAN
             NOD2 = LNODS(IELEM, 2)
             MATNO = LMATS(IELEM)
             If NOD1 = 0 Or NOD2 = 0 Or MATNO = 0 Or ELEN = 0 Then
-                Print(2, J, NCUT)
+                ' A member left out gets its own NCUTP stations, all at x = 0 with nothing in them.
+                NCUT = NCUTP(IELEM)
+                Print(2, IELEM, NCUT)
                 For ICUT = 1 To NCUT
-                    Print(2, XPOSI(ICUT))
+                    Print(2, ZERO)
                     Print(2, ZERO, ZERO, ZERO, ZERO, ZERO, ZERO)
                 Next ICUT
                 PrintLine(2, SPC(0))
                 Print(3, IELEM, NCUT, SLEND, FCA, FBA)
                 PrintLine(3, SPC(0))
                 For ICUT = 1 To NCUT
-                    Print(3, XPOSI(ICUT))
+                    Print(3, ZERO)
                     Print(3, ZERO, ZERO, ZERO, ZERO)
                 Next ICUT
                 PrintLine(3, SPC(0))
@@ -1351,6 +1354,10 @@ Partial Public Class KEISAN
                 End If
                 FCA = FCA * SFAC
                 FBA = FBA * SFAC
+                ' A zero fb takes the default F/1.5 about both axes (lateral buckling is not
+                ' considered).
+                FBY = FYLD / 1.5 * SFAC
+                FBZ = FBY
 
                 ' A zero section property or zero allowable gives a ratio of 0 instead of a
                 ' division. The total is the sum of the three absolute ratios.

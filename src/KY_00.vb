@@ -318,6 +318,8 @@ ERX:
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
         II = 5
         If II > NMATS Then II = NMATS
+        ' An empty or non-numeric Poisson ratio also goes to ERX.
+        On Error GoTo ERX
         POISSON = CSng(TextBox21.Text)
         '
         For I = 1 To II
@@ -330,9 +332,8 @@ ERX:
         ' KGOUSEI: 1 = principal stress, 0 = Mises.
         If RadioButton2.Checked = True Then KGOUSEI = 1 Else KGOUSEI = 0
         ' 応力計算を書き出す
-        On Error GoTo ERX
         ' Overwrites the same file read in Load, in the same field order. On a write error, the
-        ' calculation form is not opened.
+        ' file is closed and the calculation form is not opened.
         FileOpen(1, FL9, OpenMode.Output)
         PrintLine(1, POISSON)
         For I = 1 To NMATS
@@ -353,6 +354,7 @@ ERX:
         Me.Close()
         Exit Sub
 ERX:
+        FileClose(1)
         MsgBox("キャンセルします", MsgBoxStyle.Critical, "注意：ﾃﾞｰﾀｴﾗｰ")
         Exit Sub
 

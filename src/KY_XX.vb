@@ -212,8 +212,11 @@ ENDPRINT:
         Me.Close()
         Exit Sub
 ' Error 6 is overflow; execution resumes at the statement after the one that failed. Any other
-' error leaves the handler straight away, skipping FileClose and the completion message.
+' error closes the files, is reported and ends the run.
 SUBEND: If (Err.Number = 6) Then Resume Next
+        FileClose(1, 2, 3)
+        MsgBox("警告 ･･･ ｴﾗｰ No,= " & Err.Number, MsgBoxStyle.Critical, "ﾃﾞｰﾀｴﾗｰ")
+        Me.Close()
     End Sub
     '
     '
@@ -570,10 +573,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(1) = P
         'page 2
-        SGTZ(2) = SHEAZ(J) / (-SIP / Math.Cos(X45))
+        SGTZ(2) = SHEAZ(J) / (-SIP / Math.Cos(X67))
         SGTY(2) = SHEAY(J) / (SIP / Math.Cos(X22))
         SGTX(2) = TORTX(J) / (SJ / DX)
-        SGMZ(2) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X45)))
+        SGMZ(2) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X67)))
         SGMY(2) = BENDY(J) / (-SIY / (DX * Math.Cos(X22)))
         TSGT(2) = SGA + SGMZ(2) + SGMY(2)
         TSGS(2) = SGTZ(2) + SGTY(2) + SGTX(2)
@@ -582,11 +585,11 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(2) = P
         'page 3
-        SGTZ(3) = SHEAZ(J) / (-SIP / Math.Cos(X67))
-        SGTY(3) = SHEAY(J) / (SIP / Math.Cos(X67))
+        SGTZ(3) = SHEAZ(J) / (-SIP / Math.Cos(X45))
+        SGTY(3) = SHEAY(J) / (SIP / Math.Cos(X45))
         SGTX(3) = TORTX(J) / (SJ / DX)
-        SGMZ(3) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X67)))
-        SGMY(3) = BENDY(J) / (-SIY / (DX * Math.Cos(X67)))
+        SGMZ(3) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X45)))
+        SGMY(3) = BENDY(J) / (-SIY / (DX * Math.Cos(X45)))
         TSGT(3) = SGA + SGMZ(3) + SGMY(3)
         TSGS(3) = SGTZ(3) + SGTY(3) + SGTX(3)
         S1 = TSGT(3)
@@ -595,10 +598,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         TSGP(3) = P
         'page 4
         SGTZ(4) = SHEAZ(J) / (-SIP / Math.Cos(X22))
-        SGTY(4) = SHEAY(J) / (SIP / Math.Cos(X45))
+        SGTY(4) = SHEAY(J) / (SIP / Math.Cos(X67))
         SGTX(4) = TORTX(J) / (SJ / DX)
         SGMZ(4) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X22)))
-        SGMY(4) = BENDY(J) / (-SIY / (DX * Math.Cos(X45)))
+        SGMY(4) = BENDY(J) / (-SIY / (DX * Math.Cos(X67)))
         TSGT(4) = SGA + SGMZ(4) + SGMY(4)
         TSGS(4) = SGTZ(4) + SGTY(4) + SGTX(4)
         S1 = TSGT(4)
@@ -617,10 +620,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         TSGP(5) = P
         'page 6
         SGTZ(6) = SHEAZ(J) / (-SIP / Math.Cos(X22))
-        SGTY(6) = SHEAY(J) / (-SIP / Math.Cos(X45))
+        SGTY(6) = SHEAY(J) / (-SIP / Math.Cos(X67))
         SGTX(6) = TORTX(J) / (SJ / DX)
         SGMZ(6) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X22)))
-        SGMY(6) = BENDY(J) / (SIY / (DX * Math.Cos(X45)))
+        SGMY(6) = BENDY(J) / (SIY / (DX * Math.Cos(X67)))
         TSGT(6) = SGA + SGMZ(6) + SGMY(6)
         TSGS(6) = SGTZ(6) + SGTY(6) + SGTX(6)
         S1 = TSGT(6)
@@ -628,11 +631,11 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(6) = P
         'page 7
-        SGTZ(7) = SHEAZ(J) / (-SIP / Math.Cos(X67))
-        SGTY(7) = SHEAY(J) / (-SIP / Math.Cos(X67))
+        SGTZ(7) = SHEAZ(J) / (-SIP / Math.Cos(X45))
+        SGTY(7) = SHEAY(J) / (-SIP / Math.Cos(X45))
         SGTX(7) = TORTX(J) / (SJ / DX)
-        SGMZ(7) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X67)))
-        SGMY(7) = BENDY(J) / (SIY / (DX * Math.Cos(X67)))
+        SGMZ(7) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X45)))
+        SGMY(7) = BENDY(J) / (SIY / (DX * Math.Cos(X45)))
         TSGT(7) = SGA + SGMZ(7) + SGMY(7)
         TSGS(7) = SGTZ(7) + SGTY(7) + SGTX(7)
         S1 = TSGT(7)
@@ -640,10 +643,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(7) = P
         'page 8
-        SGTZ(8) = SHEAZ(J) / (-SIP / Math.Cos(X45))
+        SGTZ(8) = SHEAZ(J) / (-SIP / Math.Cos(X67))
         SGTY(8) = SHEAY(J) / (-SIP / Math.Cos(X22))
         SGTX(8) = TORTX(J) / (SJ / DX)
-        SGMZ(8) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X45)))
+        SGMZ(8) = BENDZ(J) / (-SIZ / (DX * Math.Cos(X67)))
         SGMY(8) = BENDY(J) / (SIY / (DX * Math.Cos(X22)))
         TSGT(8) = SGA + SGMZ(8) + SGMY(8)
         TSGS(8) = SGTZ(8) + SGTY(8) + SGTX(8)
@@ -662,10 +665,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(9) = P
         'page 10
-        SGTZ(10) = SHEAZ(J) / (SIP / Math.Cos(X45))
+        SGTZ(10) = SHEAZ(J) / (SIP / Math.Cos(X67))
         SGTY(10) = SHEAY(J) / (-SIP / Math.Cos(X22))
         SGTX(10) = TORTX(J) / (SJ / DX)
-        SGMZ(10) = BENDZ(J) / (SIZ / (DX * Math.Cos(X45)))
+        SGMZ(10) = BENDZ(J) / (SIZ / (DX * Math.Cos(X67)))
         SGMY(10) = BENDY(J) / (SIY / (DX * Math.Cos(X22)))
         TSGT(10) = SGA + SGMZ(10) + SGMY(10)
         TSGS(10) = SGTZ(10) + SGTY(10) + SGTX(10)
@@ -674,11 +677,11 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(10) = P
         'page 11
-        SGTZ(11) = SHEAZ(J) / (SIP / Math.Cos(X67))
-        SGTY(11) = SHEAY(J) / (-SIP / Math.Cos(X67))
+        SGTZ(11) = SHEAZ(J) / (SIP / Math.Cos(X45))
+        SGTY(11) = SHEAY(J) / (-SIP / Math.Cos(X45))
         SGTX(11) = TORTX(J) / (SJ / DX)
-        SGMZ(11) = BENDZ(J) / (SIZ / (DX * Math.Cos(X67)))
-        SGMY(11) = BENDY(J) / (SIY / (DX * Math.Cos(X67)))
+        SGMZ(11) = BENDZ(J) / (SIZ / (DX * Math.Cos(X45)))
+        SGMY(11) = BENDY(J) / (SIY / (DX * Math.Cos(X45)))
         TSGT(11) = SGA + SGMZ(11) + SGMY(11)
         TSGS(11) = SGTZ(11) + SGTY(11) + SGTX(11)
         S1 = TSGT(11)
@@ -687,10 +690,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         TSGP(11) = P
         'page 12
         SGTZ(12) = SHEAZ(J) / (SIP / Math.Cos(X22))
-        SGTY(12) = SHEAY(J) / (-SIP / Math.Cos(X45))
+        SGTY(12) = SHEAY(J) / (-SIP / Math.Cos(X67))
         SGTX(12) = TORTX(J) / (SJ / DX)
         SGMZ(12) = BENDZ(J) / (SIZ / (DX * Math.Cos(X22)))
-        SGMY(12) = BENDY(J) / (SIY / (DX * Math.Cos(X45)))
+        SGMY(12) = BENDY(J) / (SIY / (DX * Math.Cos(X67)))
         TSGT(12) = SGA + SGMZ(12) + SGMY(12)
         TSGS(12) = SGTZ(12) + SGTY(12) + SGTX(12)
         S1 = TSGT(12)
@@ -709,10 +712,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         TSGP(13) = P
         'page 14
         SGTZ(14) = SHEAZ(J) / (SIP / Math.Cos(X22))
-        SGTY(14) = SHEAY(J) / (SIP / Math.Cos(X45))
+        SGTY(14) = SHEAY(J) / (SIP / Math.Cos(X67))
         SGTX(14) = TORTX(J) / (SJ / DX)
         SGMZ(14) = BENDZ(J) / (SIZ / (DX * Math.Cos(X22)))
-        SGMY(14) = BENDY(J) / (-SIY / (DX * Math.Cos(X45)))
+        SGMY(14) = BENDY(J) / (-SIY / (DX * Math.Cos(X67)))
         TSGT(14) = SGA + SGMZ(14) + SGMY(14)
         TSGS(14) = SGTZ(14) + SGTY(14) + SGTX(14)
         S1 = TSGT(14)
@@ -720,11 +723,11 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(14) = P
         'page 15
-        SGTZ(15) = SHEAZ(J) / (SIP / Math.Cos(X67))
-        SGTY(15) = SHEAY(J) / (SIP / Math.Cos(X67))
+        SGTZ(15) = SHEAZ(J) / (SIP / Math.Cos(X45))
+        SGTY(15) = SHEAY(J) / (SIP / Math.Cos(X45))
         SGTX(15) = TORTX(J) / (SJ / DX)
-        SGMZ(15) = BENDZ(J) / (SIZ / (DX * Math.Cos(X67)))
-        SGMY(15) = BENDY(J) / (-SIY / (DX * Math.Cos(X67)))
+        SGMZ(15) = BENDZ(J) / (SIZ / (DX * Math.Cos(X45)))
+        SGMY(15) = BENDY(J) / (-SIY / (DX * Math.Cos(X45)))
         TSGT(15) = SGA + SGMZ(15) + SGMY(15)
         TSGS(15) = SGTZ(15) + SGTY(15) + SGTX(15)
         S1 = TSGT(15)
@@ -732,10 +735,10 @@ SUBEND: If (Err.Number = 6) Then Resume Next
         Call GOUSEI()
         TSGP(15) = P
         'page 16
-        SGTZ(16) = SHEAZ(J) / (SIP / Math.Cos(X45))
+        SGTZ(16) = SHEAZ(J) / (SIP / Math.Cos(X67))
         SGTY(16) = SHEAY(J) / (SIP / Math.Cos(X22))
         SGTX(16) = TORTX(J) / (SJ / DX)
-        SGMZ(16) = BENDZ(J) / (SIZ / (DX * Math.Cos(X45)))
+        SGMZ(16) = BENDZ(J) / (SIZ / (DX * Math.Cos(X67)))
         SGMY(16) = BENDY(J) / (-SIY / (DX * Math.Cos(X22)))
         TSGT(16) = SGA + SGMZ(16) + SGMY(16)
         TSGS(16) = SGTZ(16) + SGTY(16) + SGTX(16)

@@ -145,6 +145,7 @@ Public Class TXTOUT
                     Next J
                 End If
             End If
+            L = Len(CStr(ZAKTL(I)))
             If FLAG6 = 1 Then Print(1, SPC(13 - L), ZAKTL(I))
             PrintLine(1, SPC(0))
         Next I
@@ -496,7 +497,7 @@ Public Class TXTOUT
                 DJ = SIGMAC(J) : II = JJ + 14 : MM = 3 : Call KETAAWASE()
                 DJ = SGMABY(J) : II = JJ + 28 : MM = 3 : Call KETAAWASE()
                 DJ = SGMABZ(J) : II = JJ + 42 : MM = 3 : Call KETAAWASE()
-                DJ = IMN(5) : II = JJ + 56 : MM = 11 : Call KETAAWASE()
+                DJ = IMN(5) : II = JJ + 56 : MM = 3 : Call KETAAWASE()
 
                 KEYWORD = 1
                 ' The stress ratio is always printed in fixed-point format with 3 decimals.
@@ -620,6 +621,7 @@ Public Class TXTOUT
 JUSHO:
 
         MsgBox("キャンセルします！")
+        FileClose(1, 2)
         Close()
         Exit Sub
 

@@ -55,4 +55,51 @@ Public Class KYTests
         Assert.Equal(kyt, f.TextBox1.Lines.Take(kyt.Length))
         f.Close()
     End Sub
+
+    ' Pipe points 2, 3 and 4 lie 22.5°, 45° and 67.5° round from point 1: σy scales by their cosines.
+    <Fact>
+    Public Sub PipeBendingFollowsThePointAngle()
+        Dim kyt = Extremes(False)
+        Dim i = Array.IndexOf(kyt, "[部材No, 2   x= 0 ]")
+        Dim sy = Function(k As Integer) Val(kyt(i + k).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(2))
+        Assert.Equal(Math.Cos(Math.PI / 8), sy(2) / sy(1), 3)
+        Assert.Equal(Math.Cos(Math.PI / 4), sy(3) / sy(1), 3)
+        Assert.Equal(Math.Cos(3 * Math.PI / 8), sy(4) / sy(1), 3)
+    End Sub
+
+    ' An emptied Poisson box is refused with a message instead of an exception.
+    <Fact>
+    Public Sub EmptyPoissonIsRefused()
+        LoadModel(Sample("frame.MRX"))
+        Dim f As New KY_00
+        f.Show()
+        f.TextBox21.Text = ""
+        Messages.Clear()
+        Invoke(f, "OK_Click", f.OK, EventArgs.Empty)
+        Assert.Contains("キャンセルします", Messages)
+        f.Close()
+    End Sub
+
+    ' A section name KY_XX cannot read (no "*") is reported, and leaves no file open: the next run
+    ' writes its whole report. A KY_XX left showing 計 算 中 is closed so the test cannot hang.
+    <Fact>
+    Public Sub UnreadableSectionIsReportedAndNextRunWorks()
+        Dim guard As New Timer With {.Interval = 300}
+        AddHandler guard.Tick, Sub()
+                                   If Application.OpenForms.Cast(Of Form).Any(Function(m) m.GetType().Name = "MessageBoxForm") Then Exit Sub
+                                   For Each w As KY_XX In Application.OpenForms.OfType(Of KY_XX).Where(Function(x) x.Visible And x.Label2.Text = "計 算 中").ToList()
+                                       w.Close()
+                                   Next
+                               End Sub
+        guard.Start()
+        Dim file = Sample("boxcant.MRX")
+        IO.File.WriteAllText(file, IO.File.ReadAllText(file).Replace("BX200*200*9*9", "BX200"))
+        LoadModel(file)
+        Helpers.Calculate()
+        Messages.Clear()
+        Extremes(False, False)
+        Assert.Contains(Messages, Function(m) m.Contains("ｴﾗｰ"))
+        Assert.Equal(0.3267, Math.Abs(Val(Point5(Extremes(False, True, "boxcant.MRX"), 1)(5))), 4)
+        guard.Dispose()
+    End Sub
 End Class

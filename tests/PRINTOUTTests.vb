@@ -32,4 +32,23 @@ Public Class PRINTOUTTests
         Assert.True(pages > 1)
         f.Close()
     End Sub
+
+    ' The calculation report stopped by a damaged result file leaves no file open: the next
+    ' calculation runs and writes its report.
+    <Fact>
+    Public Sub ReportStoppedByDamagedResultLeavesNoFileOpen()
+        Dim file = Sample("cantilever.MRX")
+        LoadModel(file)
+        Calculate()
+        IO.File.WriteAllText(Path.ChangeExtension(file, ".INF"), "1")
+        Messages.Clear()
+        KEYWORDT = 1
+        Dim t As New TXTOUT
+        t.ShowDialog()
+        t.Dispose()
+        KEYWORDT = 0
+        Assert.Contains("キャンセルします！", Messages)
+        Calculate()
+        Assert.Contains("-0.718", IO.File.ReadAllText(Path.ChangeExtension(file, ".DOC")))
+    End Sub
 End Class

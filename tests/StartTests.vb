@@ -26,4 +26,32 @@ Public Class StartTests
         s.ShowDialog()
         Assert.Equal("cantilever", IO.File.ReadAllLines(saved)(0))
     End Sub
+
+    ' Saved with no file name yet (a new model's steps, to BACKUP.MRX in the working folder) and
+    ' saved as .MRN (12 properties, no names), the model loads back with its materials intact.
+    <Fact>
+    Public Sub BackupAndMrnSavesLoadBack()
+        Dim file = Sample("frame.MRX")
+        Dim dir = Path.GetDirectoryName(file)
+        LoadModel(file)
+        Dim cwd = Environment.CurrentDirectory
+        Environment.CurrentDirectory = dir
+        FL0 = "" : KEYWORD = 1
+        Dim s As New IDSAVE
+        s.ShowDialog()
+        Environment.CurrentDirectory = cwd
+        LoadModel(Path.Combine(dir, "BACKUP.MRX"))
+        Assert.Equal(1.0, YCODP(2, 2))
+        Assert.Equal("PP216.3*8.2", MATER(2))
+        Assert.Equal(53.6, PROPS(2, 3), 3)
+
+        LoadModel(file)
+        FileNames.Enqueue(Path.Combine(dir, "frame.MRN"))
+        KEYWORD = 0
+        s = New IDSAVE
+        s.ShowDialog()
+        LoadModel(Path.Combine(dir, "frame.MRN"))
+        Assert.Equal(20500.0, PROPS(2, 1))
+        Assert.Equal(53.6, PROPS(2, 3), 3)
+    End Sub
 End Class
