@@ -92,6 +92,10 @@ Partial Public Class INMAT
         '*************** Properties
 
         Label200.Text = NMATS
+        ' Copies kept for Cancel, since scrolling, F1 and F6 change the tables as they go.
+        NMATS0 = NMATS : PROPS0 = PROPS : MATER0 = MATER : LMATS0 = LMATS
+        If NMATS > 0 Then PROPS0 = PROPS.Clone() : MATER0 = MATER.Clone()
+        If NELEM > 0 Then LMATS0 = LMATS.Clone()
 
         LK = 0
         LN = 1
@@ -236,7 +240,7 @@ Partial Public Class INMAT
 
                 'PageUp
             Case Keys.PageUp
-                If NMATS > 5 Then MM = 5 : LK0 = LK : LK = LK - 5 : If LK - 5 < 0 Then LK = 0
+                If NMATS > 5 Then MM = 5 : LK0 = LK : LK = LK - 5 : If LK < 0 Then LK = 0
 
                 'Home
             Case Keys.Home
@@ -261,6 +265,8 @@ Partial Public Class INMAT
         If MM > 20 Then KEYSUB2X()
         ' The last scroll offset is NMATS - 5. For example, 8 materials give a Maximum of 4.
         If MM > 20 And NMATS >= 5 Then VScrollBar1.Maximum = NMATS - 4
+        ' F1 past five materials needs the bar that the load left disabled.
+        If MM > 20 And NMATS > 5 Then VScrollBar1.Enabled = True
 
     End Sub
 
@@ -307,7 +313,7 @@ Partial Public Class INMAT
 
                 'PageUp
             Case Keys.PageUp
-                If NMATS > 5 Then MM = 5 : LK0 = LK : LK = LK - 5 : If LK - 5 < 0 Then LK = 0
+                If NMATS > 5 Then MM = 5 : LK0 = LK : LK = LK - 5 : If LK < 0 Then LK = 0
 
                 'Home
             Case Keys.Home
@@ -327,6 +333,7 @@ Partial Public Class INMAT
 
         If MM > 20 Then KEYSUB2X()
         If MM > 20 And NMATS >= 5 Then VScrollBar1.Maximum = NMATS - 4
+        If MM > 20 And NMATS > 5 Then VScrollBar1.Enabled = True
     End Sub
 
     '---------------------------------

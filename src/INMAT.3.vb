@@ -6,6 +6,10 @@ Partial Public Class INMAT
     Dim buttonin(5) As System.Windows.Forms.Button
     Dim labelin(5) As System.Windows.Forms.Label
     Dim LK, LN, LK0 As Integer
+    Dim PROPS0(,) As Single
+    Dim MATER0() As String
+    Dim LMATS0() As Integer
+    Dim NMATS0 As Integer
     Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
 
 #Region "TextBoxKP_KeyPress"
@@ -127,7 +131,9 @@ OK_Err:
 #End Region
     Private Sub Cancel_Click(ByVal sender As System.Object, _
                                  ByVal e As System.EventArgs) Handles Button99.Click
-        ' Closes without writing anything to MATER or PROPS, so edits in the boxes are lost.
+        ' Closes without writing anything to MATER or PROPS, so edits in the boxes are lost. Rows
+        ' stored by scrolling and the F1/F6 changes are put back from the copies.
+        NMATS = NMATS0 : PROPS = PROPS0 : MATER = MATER0 : LMATS = LMATS0
         Me.Close()
     End Sub
 

@@ -118,6 +118,8 @@ Partial Public Class INMAT
             If KSIY1 < KSIX1 Then GG = Math.Sqrt(KSIY1 / KSA) Else GG = Math.Sqrt(KSIX1 / KSA)
         End If
         If SS = "BS" Then
+            ' Steps past the fourth field, so UC is read from the fifth.
+            If L > 0 Then MJ = MJ.Substring(L, LN - L)
             LN = Len(MJ)
             L = InStr(MJ, "*")
             If L = 0 Then UC = MJ / 10 Else UC = (MJ.Substring(0, L - 1)) / 10

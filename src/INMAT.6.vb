@@ -155,6 +155,8 @@ Partial Public Class INMAT
         End If
 
         If S = "BS" Then
+            ' Steps past the MX field, so MJ2 is read from the fifth.
+            If L > 0 Then MJ = MJ.Substring(L, LL - L)
             LL = Len(MJ)
             L = InStr(MJ, "*")
             If L = 0 Then

@@ -200,6 +200,8 @@ Public Class INSET
         ' Fewer than two nodes sets the same KEYWORD as the cancel button but returns without
         ' closing the dialog.
         If TextBox1.Text < 2 Then : KEYWORD = 9 : Exit Sub : End If
+        ' The other counts are converted before any is applied, so an empty one cancels them all.
+        MM = CInt(TextBox2.Text) + CInt(TextBox3.Text) + CInt(TextBox4.Text) + CInt(TextBox5.Text) + CInt(TextBox6.Text)
 
         '変更チェック----------
 
@@ -325,7 +327,7 @@ Public Class INSET
                 If NCUTP(I) = 0 Then NCUTP(I) = 2
             Next I
             '精度が2未満なら2に修正
-            For I = M To NELEM
+            For I = M + 1 To NELEM
                 NCUTP(I) = 2
             Next I
             If MCUTN < 2 Then MCUTN = 2
@@ -539,6 +541,7 @@ Public Class INSET
 ERRORNEW:  'タイトルは取り消し
 
         MsgBox("00-キャンセルします", 16, "注意：ﾃﾞｰﾀｴﾗｰ")
+        KEYWORD = 9
 
         Me.Close()
 
@@ -664,17 +667,19 @@ ERRORNEW:  'タイトルは取り消し
         '//国土交通省告示規定値に変換　2006.04.01
 
         Dim II_RESULT As Integer  '確認指定
+        Dim NX As Integer
 
         ' The mixed-material prompt is only considered when there are two or more materials.
         If NMATS >= 2 Then
 
-            II = 1 : mathantei()
-            II = 2 : mathantei()
-            II = 10 : mathantei()
-            II = 11 : mathantei()
-            II = 13 : mathantei()
+            ' NX keeps the largest count of distinct values, since each call overwrites NN.
+            II = 1 : mathantei() : NX = NN
+            II = 2 : mathantei() : If NN > NX Then NX = NN
+            II = 10 : mathantei() : If NN > NX Then NX = NN
+            II = 11 : mathantei() : If NN > NX Then NX = NN
+            II = 13 : mathantei() : If NN > NX Then NX = NN
 
-            If NN > 1 Then
+            If NX > 1 Then
                 II_RESULT = MsgBox("材料特性の違うものが混在しています。同一に更新しますか？" & vbCrLf & "　     OK=同一に更新する     ｷｬﾝｾﾙ=更新しない", 33, "材料特性")
                 If II_RESULT = 2 Then
                     Exit Sub

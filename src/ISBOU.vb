@@ -5,6 +5,8 @@
 Public Class ISBOU
     Dim datain(5, 6) As System.Windows.Forms.TextBox
     Dim labelin(5) As System.Windows.Forms.Label
+    Dim LBOUN0() As Integer
+    Dim VFIXD0(,) As Single
 
     Private Sub ISBOU_Load(ByVal sender As System.Object, _
                       ByVal e As System.EventArgs) Handles MyBase.Load
@@ -74,6 +76,8 @@ Public Class ISBOU
         Next I
         '   COORDの入力
         Label200.Text = NBOUN
+        ' Copies kept for Cancel, since scrolling writes the rows back as it goes.
+        LBOUN0 = LBOUN.Clone() : VFIXD0 = VFIXD.Clone()
         K = 0
         L = 0
         N = 1
@@ -315,6 +319,7 @@ ERROR1:
     End Sub
     Private Sub Cancel_Click(ByVal sender As System.Object, _
                             ByVal e As System.EventArgs) Handles Button2.Click
+        LBOUN = LBOUN0 : VFIXD = VFIXD0
         Me.Close()
     End Sub
 
@@ -323,8 +328,9 @@ ERROR1:
     End Sub
 
     Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
-        ' L is the new top offset; KEYSUB2 saves under the old K before redrawing.
-        L = VScrollBar1.Value
+        ' L is the new top offset; KEYSUB2 saves under the old K before redrawing. Value still
+        ' holds the old offset while Scroll runs, so the new one is taken from the event.
+        L = e.NewValue
         KEYSUB2()
     End Sub
 

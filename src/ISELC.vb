@@ -2,6 +2,7 @@ Public Class ISELC
 
     Dim datain(5, 12) As TextBox
     Dim labelin(5) As Label
+    Dim LCODE0(,) As Integer
 
     Private Sub ISELC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -89,6 +90,8 @@ Public Class ISELC
         Next I
         'ORIGINﾚｲｱｳﾄ設定
         Label200.Text = NELEM
+        ' A copy kept for Cancel, since scrolling writes the rows back as it goes.
+        LCODE0 = LCODE.Clone()
         K = 0
         L = 0
         N = 1
@@ -175,7 +178,7 @@ Public Class ISELC
     End Sub
     Private Sub KEYSUB2()
         On Error GoTo Err1
-        For I = 1 To 5
+        For I = 1 To 12
             If datain(N, I).Text = "" Then
                 datain(N, I).Text = "0"
             End If
@@ -261,6 +264,7 @@ Err1:
     End Sub
 
     Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        LCODE = LCODE0
         Me.Close()
     End Sub
 
@@ -268,8 +272,9 @@ Err1:
     End Sub
 
     Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
-        ' Scroll sets the target offset; KEYSUB2 saves under the old offset first.
-        L = VScrollBar1.Value
+        ' Scroll sets the target offset; KEYSUB2 saves under the old offset first. Value still
+        ' holds the old offset while Scroll runs, so the new one is taken from the event.
+        L = e.NewValue
         KEYSUB2()
     End Sub
 

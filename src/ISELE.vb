@@ -5,6 +5,9 @@ Public Class ISELE
     Dim labelin(5) As Label
     Dim Y As Integer
     Dim YC As String
+    Dim YCODL0() As String
+    Dim YCODP0(,), CUTLE0(), ZAKTL0() As Single
+    Dim NCUTP0() As Integer
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         datain(1, 0) = TextBox10 : datain(1, 1) = TextBox11 : datain(1, 2) = TextBox12
@@ -56,6 +59,9 @@ Public Class ISELE
             Next J
         Next I
         Label200.Text = NELEM
+        ' Copies kept for Cancel, since scrolling writes the rows back as it goes.
+        YCODL0 = YCODL.Clone() : YCODP0 = YCODP.Clone() : CUTLE0 = CUTLE.Clone()
+        NCUTP0 = NCUTP.Clone() : ZAKTL0 = ZAKTL.Clone()
         K = 0 : L = 0 : N = 1
         II = 5
         If II > NELEM Then : II = NELEM : End If
@@ -238,7 +244,7 @@ LABK1:
         YC = ""
         If N > 1 And e.KeyChar = "=" Then
             datain(N, 0).Text = datain(N - 1, 0).Text
-            YC = UCase(e.KeyChar)
+            YC = datain(N, 0).Text
         End If
         If e.KeyChar = "1" Or e.KeyChar = "x" Or e.KeyChar = "X" Then : YC = "X" : End If
         If e.KeyChar = "2" Or e.KeyChar = "y" Or e.KeyChar = "Y" Then : YC = "Y" : End If
@@ -258,8 +264,9 @@ LABK1:
             LX = COORD(N2, 1) - COORD(N1, 1)
             LY = COORD(N2, 2) - COORD(N1, 2)
             LZ = COORD(N2, 3) - COORD(N1, 3)
-            ' Y marks the global axis the member runs along (1 X, 2 Y, 3 Z). A requested y axis
-            ' parallel to the member is swapped for a perpendicular one below.
+            ' Y marks the global axis the member runs along (1 X, 2 Y, 3 Z), 0 for none. A
+            ' requested y axis parallel to the member is swapped for a perpendicular one below.
+            Y = 0
             If LY = 0 And LZ = 0 Then : Y = 1 : End If
             If LX = 0 And LZ = 0 Then : Y = 2 : End If
             If LX = 0 And LY = 0 Then : Y = 3 : End If
@@ -368,11 +375,13 @@ LABOK1:
         Exit Sub
     End Sub
     Private Sub VScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
-        L = VScrollBar1.Value
+        ' Value still holds the old offset while Scroll runs, so the new one is taken from the event.
+        L = e.NewValue
         KEYSUB2()
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' Closing here does not undo rows already written back while scrolling.
+        ' Rows already written back while scrolling are put back from the copies.
+        YCODL = YCODL0 : YCODP = YCODP0 : CUTLE = CUTLE0 : NCUTP = NCUTP0 : ZAKTL = ZAKTL0
         Me.Close()
     End Sub
 End Class

@@ -13,6 +13,7 @@ Public Class ISMAT
 
     Dim labelin(5) As Label
     Dim datain(5, 5) As TextBox
+    Dim PROPS0(,) As Single
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '== 数値入力確認    KeyDown イベントハンドラ ==
@@ -76,6 +77,8 @@ Public Class ISMAT
 
 
         Label200.Text = NMATS
+        ' A copy kept for Cancel, since paging writes the rows back as it goes.
+        PROPS0 = PROPS.Clone()
 
         ' K is the offset of the material shown in row 1. L is the offset to show next, and
         ' KEYSUB2X copies it into K.
@@ -316,6 +319,7 @@ err:
     End Sub
 
     Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button99.Click
+        PROPS = PROPS0
         Me.Close()
     End Sub
 
@@ -326,7 +330,8 @@ err:
 
 
     Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
-        L = VScrollBar1.Value
+        ' Value still holds the old offset while Scroll runs, so the new one is taken from the event.
+        L = e.NewValue
         KEYSUB2()
     End Sub
 
