@@ -92,10 +92,6 @@ Partial Public Class INMAT
         '*************** Properties
 
         Label200.Text = NMATS
-        ' Copies kept for Cancel, since scrolling, F1 and F6 change the tables as they go.
-        NMATS0 = NMATS : PROPS0 = PROPS : MATER0 = MATER : LMATS0 = LMATS
-        If NMATS > 0 Then PROPS0 = PROPS.Clone() : MATER0 = MATER.Clone()
-        If NELEM > 0 Then LMATS0 = LMATS.Clone()
 
         LK = 0
         LN = 1

@@ -6,10 +6,6 @@ Partial Public Class INMAT
     Dim buttonin(5) As System.Windows.Forms.Button
     Dim labelin(5) As System.Windows.Forms.Label
     Dim LK, LN, LK0 As Integer
-    Dim PROPS0(,) As Single
-    Dim MATER0() As String
-    Dim LMATS0() As Integer
-    Dim NMATS0 As Integer
     Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
 
 #Region "TextBoxKP_KeyPress"
@@ -131,9 +127,8 @@ OK_Err:
 #End Region
     Private Sub Cancel_Click(ByVal sender As System.Object, _
                                  ByVal e As System.EventArgs) Handles Button99.Click
-        ' Closes without writing anything to MATER or PROPS, so edits in the boxes are lost. Rows
-        ' stored by scrolling and the F1/F6 changes are put back from the copies.
-        NMATS = NMATS0 : PROPS = PROPS0 : MATER = MATER0 : LMATS = LMATS0
+        ' Closes without writing the boxes to MATER or PROPS, so edits in the boxes are lost; rows
+        ' already stored by scrolling, F1 and F6 stay, as in the other input editors.
         Me.Close()
     End Sub
 

@@ -336,7 +336,7 @@ Err1:
 
     Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
         ' KEYSUB2 saves with the old K and then redraws at this new L.
-        L = VScrollBar1.Value
+        L = e.NewValue
         Call KEYSUB2()
     End Sub
 
