@@ -29,7 +29,9 @@ Public Class DXFIN
     ''' nodes and duplicate members, and then closes the form.
     ''' </summary>
     Private Sub DXFIN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ZH As Object, ZD As Object, ZS As Object
+        ' The check settings: unconnected member ends (ZH), duplicate members (ZD), and node pairs
+        ' closer than ZS, the distance at which the closest pair below is reported.
+        Dim ZH As Object = 1, ZD As Object = 1, ZS As Object = 10
         Dim NICOS%
         On Error GoTo ErrorHandler
 
@@ -632,6 +634,7 @@ LOOP5:
             ' signed global axis it lies on within 0.001, or 4 if it lies on none. In the example
             ' above, WL(1)=3 and WL(2)=2.
             For JL = 0 To 1
+                WL(JL + 1) = 0
                 FL = 1
                 EQ(3 - JL) = FL
                 EQ(2 + JL) = 0
@@ -1432,7 +1435,7 @@ ErrorHandler:
             IZ = 10800.0
             IJ = 324.0
             ZY = 5640.0
-            ZZ = 7210.0
+            ZZ = 721.0
             IK = 6.83
         End If
 

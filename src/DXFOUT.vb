@@ -132,9 +132,9 @@ Public Class DXFOUT
                     ' LLP2, rounded. Example: length 1000 with spacing 60 gives 16.67, stored as
                     ' 17. A member shorter than half the spacing gets 0.
                     ALN(I) = LGL / LLP2
-                    ' Each nonzero load direction is estimated at ALN hatch lines plus 2, plus one
-                    ' label when OUTLN is set.
-                    NN2 = NN2 + N * (ALN(I) + 2 + INFOLN)
+                    ' Each nonzero load direction is estimated at ALN hatch lines plus 3 profile
+                    ' lines, plus one label when OUTLN is set.
+                    NN2 = NN2 + N * (ALN(I) + 3 + INFOLN)
                     '   ----------------------------------
                     LXPOS(I, 2) = LGL / DXFSCALE
                     For J = 1 To 4
@@ -1107,7 +1107,7 @@ L7:     NN = 721
             End If
 
             '-----------------------------------------ファイル名
-            TEXTCOD(1) = (EXTMAX(1) - EXTMIN(1)) / 2 * DXFSC(1)
+            TEXTCOD(1) = (EXTMIN(1) + (EXTMAX(1) - EXTMIN(1)) / 2) * DXFSC(1)
             TEXTCOD(2) = (EXTMIN(2) - (EXTMAX(1) - EXTMIN(1)) / 10) * DXFSC(2)
             TEXTCOD(3) = EXTMIN(3) * DXFSC(3)
             CLR = "C9"
@@ -1183,7 +1183,8 @@ L8:     FileClose(1)
 ' of its own. Reaching the end of a template raises this error, and KEYWORD tells the handler
 ' which label follows that loop. File 2 is closed here so the next template can reopen number 2.
 ' Any other error, or error 62 with an unexpected KEYWORD, falls through to the message box and
-' ends the export. Mono reports the end of file as error 5, so it is taken by its exception.
+' ends the export with both files closed. Mono reports the end of file as error 5, so it is taken
+' by its exception.
 L9:     If TypeOf Err.GetException() Is IO.EndOfStreamException Then Err.Number = 62
         If KEYWORD = 1 And Err.Number = 62 Then FileClose(2) : Resume L0
         If KEYWORD = 2 And Err.Number = 62 Then FileClose(2) : Resume L1
@@ -1196,6 +1197,7 @@ L9:     If TypeOf Err.GetException() Is IO.EndOfStreamException Then Err.Number 
         If KEYWORD = 9 And Err.Number = 62 Then FileClose(2) : Resume L8
         MsgBox("警告 ･･･ ｴﾗｰ No,= " & Err.Number & "･･･" & Err.Description & vbCrLf & Err.LastDllError,
         MsgBoxStyle.Critical, "DXFOUT ｴﾗｰ！")
+        FileClose(1) : FileClose(2)
     End Sub
 
     ''' <summary>

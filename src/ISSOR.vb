@@ -3,13 +3,13 @@ Public Class ISSOR
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' This I11 hides the class field, so the renumber table lives only for this click.
-        Dim TEMP, MLOAD, I11, di, SMAX
+        Dim TEMP, I11, di, SMAX
 
         ' Runs first so that the member sort below keys on the new material numbers.
         If Me.CheckBox4.Checked Then
             For I = 1 To NMATS - 1
                 For J = I + 1 To NMATS
-                    ' Order is column 13 ascending, then materials with column 4 above zero before
+                    ' Order is column 13 descending, then materials with column 4 above zero before
                     ' those at zero, then column 3 descending.
                     If PROPS(I, 13) > PROPS(J, 13) Then
                         GoTo 80
@@ -188,30 +188,14 @@ Public Class ISSOR
                     ZAKTL(I) = ZAKTL(J)
                     ZAKTL(J) = TEMP
                     If NLOAD = 0 Then GoTo 20
+                    ' Every load of either member moves with it.
                     For L = 1 To NLOAD
                         If LLOAD(L) = I Then
                             LLOAD(L) = J
-                            MLOAD = L
-                            GoTo 40
-                        End If
-                    Next L
-                    For L = 1 To NLOAD
-                        If LLOAD(L) = J Then
+                        ElseIf LLOAD(L) = J Then
                             LLOAD(L) = I
-                            GoTo 60
                         End If
                     Next L
-                    GoTo 20
-40:
-                    For L = 1 To NLOAD
-                        If LLOAD(L) = J And MLOAD <> L Then
-                            LLOAD(L) = I
-                            MLOAD = 0
-                            GoTo 60
-                        End If
-                    Next L
-60:
-                    MLOAD = 0
 20:
                 Next J
             Next I

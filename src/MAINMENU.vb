@@ -126,6 +126,7 @@ Public Class MAINMENU
 
 
         ' A zero span gives no limit on that axis.
+        ZSCALE = 0
         If (j - k) = 0 Then
         Else
             ZSCALE = 500 / (j - k)

@@ -104,6 +104,7 @@ Public Class ZUKEI
         ' Clears the old picture; the axes, frame and supports are always drawn first, and the
         ' optional layers go on top of them.
         graphicsObj.Clear(PictureBox1.BackColor)
+        graphicsObj.Dispose()
         JJIKU()
         JZUKEI()
         JKYOKAIM()
@@ -315,6 +316,8 @@ Public Class ZUKEI
         graphicsObj.DrawString("X", FONT1, Brushes.Blue, CSng(X1 + 10), CSng(Y0 - 8))
         graphicsObj.DrawString("Y", FONT1, Brushes.Blue, X2 + 5, Y2 - 12)
         graphicsObj.DrawString("Z", FONT1, Brushes.Blue, CSng(X0 - 5), CSng(Y1 - 20))
+        graphicsObj.Dispose()
+        FONT1.Dispose()
 
     End Sub
 
@@ -412,6 +415,7 @@ Public Class ZUKEI
             End If
 
         Next
+        graphicsObj.Dispose()
     End Sub
 
     ''' <summary>
@@ -427,6 +431,8 @@ Public Class ZUKEI
             YG1 = YG(IPOIN) + 4 * FSCALE
             graphicsObj.DrawString(CStr(IPOIN), FONT1, Brushes.Black, XG1, YG1)
         Next
+        graphicsObj.Dispose()
+        FONT1.Dispose()
 
     End Sub
 
@@ -460,6 +466,8 @@ Public Class ZUKEI
             End If
             graphicsObj.DrawString(IELEM, FONT1, Brushes.Red, XE + 6, YE + 4)
         Next
+        graphicsObj.Dispose()
+        FONT1.Dispose()
 
     End Sub
 
@@ -609,6 +617,7 @@ Public Class ZUKEI
                 Next
             Next
         End If
+        graphicsObj.Dispose()
     End Sub
 
     ''' <summary>
@@ -620,6 +629,7 @@ Public Class ZUKEI
         graphicsObj.DrawLine(Pens.Red, IXP, IYP, IXP1, IYP1)
         graphicsObj.DrawLine(Pens.Red, IXP, IYP, IXP2, IYP2)
         graphicsObj.DrawLine(Pens.Red, IXP, IYP, IXP3, IYP3)
+        graphicsObj.Dispose()
     End Sub
 
     ''' <summary>
@@ -639,6 +649,7 @@ Public Class ZUKEI
         graphicsObj.DrawArc(Pens.Red, CSng(S1), CSng(S2), IRMW, IRMH, SR, ER)
         graphicsObj.DrawLine(Pens.Blue, IXP4, IYP4, XA1, YA1)
         graphicsObj.DrawLine(Pens.Blue, IXP4, IYP4, E1, E2)
+        graphicsObj.Dispose()
     End Sub
 
     ''' <summary>
@@ -650,6 +661,7 @@ Public Class ZUKEI
         A1 = IXP - (IRMW / 2)
         A2 = IYP - (IRMH / 2)
         graphicsObj.DrawArc(Pens.Red, CSng(A1), CSng(A2), IRMW, IRMH, SR, ER)
+        graphicsObj.Dispose()
     End Sub
 
     ''' <summary>
@@ -741,8 +753,8 @@ Public Class ZUKEI
                                 If P = 0 Then
                                 Else
                                     For J = 0 To P
-                                        XA = X1 + AX * 1.5 * J
-                                        YA = Y1 + AY * J
+                                        XA = X1 + (C / P) * J
+                                        YA = Y1 + (D / P) * J
                                         XB = XA - (L1 + (S1 / P) * J) * 0.866
                                         YB = YA + (L1 + (S1 / P) * J) * 0.5
                                         graphicsObj.DrawLine(Pens.Red, XA, YA, XB, YB)
@@ -777,6 +789,7 @@ Public Class ZUKEI
                 Next
             Next
         End If
+        graphicsObj.Dispose()
 
     End Sub
 
@@ -948,6 +961,7 @@ Public Class ZUKEI
                 End If
             Next
         Next
+        graphicsObj.Dispose()
     End Sub
 
     ''' <summary>
@@ -956,15 +970,16 @@ Public Class ZUKEI
     Private Sub JUMP1423()
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
         graphicsObj.DrawLine(Pens.Red, KXP, KYP, KXP1, KYP1)
+        graphicsObj.Dispose()
     End Sub
 
     ''' <summary>
-    ''' Draws the deflected shape. TextBox1 must hold a number that CSng can parse in the current
-    ''' culture; a value of 0 is read as a magnification of 1.
+    ''' Draws the deflected shape. TextBox1 is read with Val, so an empty or non-numeric box gives
+    ''' 0, and a value of 0 is read as a magnification of 1.
     ''' </summary>
     Private Sub JHENI()
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
-        TS = CSng(TextBox1.Text)
+        TS = Val(TextBox1.Text)
         Dim A As Object
         If TS = 0 Then TS = 1
         Dim GB, SB As Single
@@ -1065,6 +1080,7 @@ Public Class ZUKEI
             V7 = (20 * FSCALE) / MK
             Label2.Text = Int(TS * V7)
         End If
+        graphicsObj.Dispose()
 
     End Sub
 
@@ -1074,8 +1090,9 @@ Public Class ZUKEI
     ''' </summary>
     Private Sub JHASHIRA()
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
-        ' The stroke half-length is TextBox2 / ZSCALE pixels; 1 / 0.05 gives 20.
-        BSC = CSng(TextBox2.Text) / ZSCALE
+        ' The stroke half-length is TextBox2 / ZSCALE pixels; 1 / 0.05 gives 20. An empty or
+        ' non-numeric box reads as 0.
+        BSC = Val(TextBox2.Text) / ZSCALE
         For IELEM = 1 To NELEM
             Dim x11, x12 As Object
             K = LNODS(IELEM, 1)
@@ -1142,6 +1159,7 @@ Public Class ZUKEI
                 End If
             End If
         Next
+        graphicsObj.Dispose()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

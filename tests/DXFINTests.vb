@@ -9,6 +9,20 @@ Public Class DXFINTests
         Invoke(Main, "DXF01_Click", Main.DXF01, EventArgs.Empty)
     End Sub
 
+    ' SAMPLE.DXF with extra entities ahead of its end, and text swaps given in pairs; both are
+    ' written "code|value|..." with | for each line break.
+    Private Function Drawing(extra As String, ParamArray swaps As String()) As String
+        Dim file = Sample("SAMPLE.DXF")
+        Dim text = IO.File.ReadAllText(file).Replace("  0" & vbLf & "ENDSEC", extra.Replace("|", vbLf) & "  0" & vbLf & "ENDSEC")
+        For i = 0 To swaps.Length - 1 Step 2
+            text = text.Replace(swaps(i).Replace("|", vbLf), swaps(i + 1).Replace("|", vbLf))
+        Next
+        IO.File.WriteAllText(file, text)
+        Return file
+    End Function
+
+    Private Const LineHead = "  0|LINE|  5|120|330|1F|100|AcDbEntity|  8|"
+
     <Fact>
     Public Sub ImportGivesFrameSupportsForceAndLoad()
         Import(Sample("SAMPLE.DXF"))
@@ -39,6 +53,48 @@ Public Class DXFINTests
         Assert.Equal({2.0F, 0.0F}, {FORCE(1, 1), FORCE(1, 2)})
         Assert.Equal(3, LLOAD(1))
         Assert.Equal(-1.5F, VLOAD(1, 1))
+    End Sub
+
+    <Fact>
+    Public Sub ImportWarnsOfCloseNodesOpenEndsAndDoubleMembers()
+        ' Member 1 drawn a second time, and a 5 cm stub from node 4 whose far end meets nothing.
+        Messages.Clear()
+        Import(Drawing(LineHead & "C1|100|AcDbLine| 10|0.0| 20|0.0| 30|3000.0| 11|0.0| 21|0.0| 31|0.0|" &
+                       LineHead & "C1|100|AcDbLine| 10|4000.0| 20|0.0| 30|3000.0| 11|4050.0| 21|0.0| 31|3000.0|"))
+        Assert.Equal(5, NELEM)
+        Assert.Contains(Messages, Function(m) m.Contains("節点が接近しています") AndAlso m.Contains("節点No,4～節点No,5 = 5"))
+        Assert.Contains(Messages, Function(m) m.Contains("部材端に接続部材がありません") AndAlso m.Contains("=5,"))
+        Assert.Contains(Messages, Function(m) m.Contains("部材が二重になっています") AndAlso m.Contains("1=4,"))
+    End Sub
+
+    <Fact>
+    Public Sub LoadOnInclinedMemberAndDeepHSection()
+        ' Member 3 drawn right to left, so its local z points down; then a load on a 3-4-5 member
+        ' whose local z lies on no global axis. Material 2 becomes the 700 mm H-section.
+        Import(Drawing(LineHead & "C2|100|AcDbLine| 10|4000.0| 20|0.0| 30|3000.0| 11|7000.0| 21|0.0| 31|7000.0|" &
+                       "  0|TEXT|  5|121|330|1F|100|AcDbEntity|  8|0|100|AcDbText| 10|5500.0| 20|0.0| 30|5000.0| 40|100.0|  1|WLZ=-2|100|AcDbText|",
+                       " 10|0.0| 20|0.0| 30|3000.0| 11|4000.0|", " 10|4000.0| 20|0.0| 30|3000.0| 11|0.0|",
+                       "MAT2=H300*150", "MAT2=H700*300"))
+        Assert.Equal({3, 4}, {LLOAD(1), LLOAD(2)})
+        Assert.Equal({1.5F, -2.0F}, {VLOAD(1, 1), VLOAD(2, 1)})
+        Assert.Equal("H700*300*13*24", MATER(2))
+        Assert.Equal(721.0F, PROPS(2, 8))
+    End Sub
+
+    ' A member sort that exchanges members 2 and 3 moves both loads of member 2 with it.
+    <Fact>
+    Public Sub MemberSortMovesEveryLoadOfAMember()
+        Dim file = Sample("cantilever4.MRX")
+        IO.File.WriteAllText(file, IO.File.ReadAllText(file).Replace(" 1  4  1  3 ", " 1  5  1  3 ").Replace(" 1 H200", " 2 -0.03 -0.03  0  0 -3  0 " & vbLf & " 1 H200"))
+        LoadModel(file)
+        Dim loads = Function() Enumerable.Range(1, NLOAD).Select(Function(l) LNODS(LLOAD(l), 1) & "-" & LNODS(LLOAD(l), 2) & ":" & VLOAD(l, 1)).OrderBy(Function(x) x).ToList()
+        Dim before = loads()
+        Dim s As New ISSOR
+        s.Show()
+        s.CheckBox1.Checked = False
+        Invoke(s, "Button1_Click", s.Button1, EventArgs.Empty)
+        Assert.Equal({1, 2, 4, 5}, Enumerable.Range(1, NELEM).Select(Function(i) LNODS(i, 1)))
+        Assert.Equal(before, loads())
     End Sub
 
     <Fact>

@@ -62,6 +62,21 @@ Public Class DXFOUTTests
         Assert.Equal(NELEM, Count(lines, "LINE", CLRH))    'displaced members
     End Sub
 
+    ' Load outlines without their labels: the table handle and the handle seed the header gives
+    ' lie above every entity handle.
+    <Fact>
+    Public Sub ResultDrawingWithoutLoadLabelsKeepsHandlesApart()
+        LoadModel(Sample("frame.MRX"))
+        Calculate()
+        Dim was = OUTLN
+        OUTLN = "False"
+        Dim lines = File.ReadAllLines(Export("Button2_Click", "frame-DO.DXF"))
+        OUTLN = was
+        Dim ids = Enumerable.Range(0, lines.Length \ 2).Where(Function(i) lines(2 * i).Trim() = "5").Select(Function(i) CInt(lines(2 * i + 1))).ToList()
+        Assert.Equal(ids.Count, ids.Distinct().Count())
+        Assert.Equal(ids.Max(), ids(0))          '$HANDSEED comes first
+    End Sub
+
     ' A plane frame has no Mz: the My/Mz = Mz moment figure is left out rather than drawn at NaN.
     <Fact>
     Public Sub MzDrawingOfPlaneFrameHoldsNoNaN()
