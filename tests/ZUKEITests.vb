@@ -1,5 +1,6 @@
 ' The drawing window ZUKEI, as the main window's 図形 opens it.
 Public Class ZUKEITests
+    Private xg, yg As Integer()
 
     ' Opens ZUKEI with all of its picture on the screen.
     Private Function Draw() As ZUKEI
@@ -9,6 +10,37 @@ Public Class ZUKEITests
         For i = 1 To 10 : Application.DoEvents() : Threading.Thread.Sleep(50) : Next
         Return z
     End Function
+
+    ' Draws with 描画 and takes the picture as shown on the screen, with the node positions.
+    Private Function Shot(z As ZUKEI) As System.Drawing.Bitmap
+        Invoke(z, "Button1_Click", z.Button1, EventArgs.Empty)
+        xg = CType(GetType(ZUKEI).GetField("XG", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(z), Integer())
+        yg = CType(GetType(ZUKEI).GetField("YG", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(z), Integer())
+        Dim size = z.PictureBox1.Size
+        Shot = New System.Drawing.Bitmap(size.Width, size.Height)
+        System.Drawing.Graphics.FromImage(Shot).CopyFromScreen(z.PictureBox1.PointToScreen(System.Drawing.Point.Empty), System.Drawing.Point.Empty, size)
+        z.Close()
+    End Function
+
+    <Fact>
+    Public Sub MomentArrowheadStaysAtNode()
+        LoadModel(Sample("frame.MRX"))
+        Dim z = Draw()
+        z.CheckBox3.Checked = True
+        Dim pic = Shot(z)
+        ' Blue strokes (the axis letters at the lower left aside) lie around the loaded node 3.
+        Dim far = 0, near = 0
+        For x = 0 To pic.Width - 1
+            For y = 0 To pic.Height - 1
+                Dim c = pic.GetPixel(x, y)
+                If c.B > 200 And c.R < 80 And c.G < 80 And Not (x < 120 And y > 450) Then
+                    If Math.Abs(x - xg(3)) < 12 And Math.Abs(y - yg(3)) < 12 Then near += 1 Else far += 1
+                End If
+            Next
+        Next
+        Assert.True(near > 0)
+        Assert.Equal(0, far)
+    End Sub
 
     <Fact>
     Public Sub EmptyScaleBoxesDrawAtDefault()
@@ -32,18 +64,12 @@ Public Class ZUKEITests
         LoadModel(file)
         Dim z = Draw()
         z.CheckBox4.Checked = True
-        Invoke(z, "Button1_Click", z.Button1, EventArgs.Empty)
-        Dim xg = CType(GetType(ZUKEI).GetField("XG", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(z), Integer())
-        Dim yg = CType(GetType(ZUKEI).GetField("YG", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(z), Integer())
-        Dim size = z.PictureBox1.Size
-        Dim shot As New System.Drawing.Bitmap(size.Width, size.Height)
-        System.Drawing.Graphics.FromImage(shot).CopyFromScreen(z.PictureBox1.PointToScreen(System.Drawing.Point.Empty), System.Drawing.Point.Empty, size)
-        z.Close()
+        Dim pic = Shot(z)
         ' Red strokes away from the axes at the lower left and the support at node 1.
         Dim near = 0, far = 0
-        For x = 0 To size.Width - 1
-            For y = 0 To size.Height - 1
-                Dim c = shot.GetPixel(x, y)
+        For x = 0 To pic.Width - 1
+            For y = 0 To pic.Height - 1
+                Dim c = pic.GetPixel(x, y)
                 If c.R > 200 And c.G < 80 And c.B < 80 And Not (x < 120 And y > 450) And Math.Abs(x - xg(1)) + Math.Abs(y - yg(1)) > 30 Then
                     If x > Math.Min(xg(2), xg(3)) - 32 And x < Math.Max(xg(2), xg(3)) + 32 And y > Math.Min(yg(2), yg(3)) - 32 And y < Math.Max(yg(2), yg(3)) + 32 Then near += 1 Else far += 1
                 End If
