@@ -215,6 +215,9 @@ Public Class INBOU
             If I > NBOUN Then Exit For
             Jwork = ""
             J = I + K
+            For JJ = 0 To 6
+                If Datain(I, JJ).Text = "" Then Datain(I, JJ).Text = "0"
+            Next JJ
             LBOUN(J) = CInt(Datain(I, 0).Text)
             For JJ = 1 To 6
                 Jwork = Jwork + Datain(I, JJ).Text
@@ -421,6 +424,9 @@ Err1:
 
         For I = 1 To II
             J = I + K
+            For JJ = 0 To 6
+                If Datain(I, JJ).Text = "" Then Datain(I, JJ).Text = "0"
+            Next JJ
             LBOUN(J) = CInt(Datain(I, 0).Text)
 
             Iwork = ""

@@ -224,14 +224,16 @@ Public Class INLOA
     End Sub
     Private Sub KEYSUB2()
         On Error GoTo 30
-        ' Only the focused row N has blanks replaced by "0". A blank in another row makes the
-        ' conversion fail.
+        ' Blanks become "0": in the focused row N here and in every shown row below.
         For I = 0 To 6
             If datain(N, I).Text = "" Then datain(N, I).Text = "0"
         Next I
         For I = 1 To 5
             If I > NLOAD Then Exit For
             J = I + K
+            For JJ = 0 To 6
+                If datain(I, JJ).Text = "" Then datain(I, JJ).Text = "0"
+            Next JJ
             LLOAD(J) = datain(I, 0).Text
             For JJ = 1 To 4
                 VLOAD(J, JJ) = datain(I, JJ).Text

@@ -189,6 +189,7 @@ Public Class ISELC
             If I > NELEM Then Exit For
             J = I + K
             For JJ = 1 To 12
+                If datain(I, JJ).Text = "" Then datain(I, JJ).Text = "0"
                 LCODE(J, JJ) = CInt(datain(I, JJ).Text)
             Next JJ
         Next I

@@ -88,6 +88,20 @@ Public Class EditorSlipTests
         Assert.Equal(3, LBOUN(3))
     End Sub
 
+    ' A flag emptied through the text box menu counts as 0 (free), in any shown row.
+    <Fact>
+    Public Sub EmptiedSupportFlagCountsAsFree()
+        LoadModel(Sample("portal.MRX"))
+        Dim f As New INBOU
+        f.Show()
+        f.TextBox22.Text = ""
+        Key(f, "TextBoxKD_KeyDown", f.TextBox10, Keys.PageDown)
+        Assert.Equal(101111L, FIXED(2))
+        f.TextBox12.Text = ""
+        Invoke(f, "OK_Click", f.OK, EventArgs.Empty)
+        Assert.Equal(101111L, FIXED(1))
+    End Sub
+
     ' Edits typed on the shown page, then F1 or F6 pressed without scrolling first.
     <Fact>
     Public Sub InsertAndDeleteKeepEditsOnScreen()
