@@ -206,10 +206,6 @@ Public Class INBOU
     Private Sub KEYSUB2()
         Dim Jwork As Object
         On Error GoTo err1
-        ' *** CHECK DATA ***
-        For J = 0 To 6
-            If Datain(N, J).Text = "" Then Datain(N, J).Text = "0"
-        Next
         ' *** UPDATED DATA ***
         For I = 1 To 5
             If I > NBOUN Then Exit For

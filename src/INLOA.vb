@@ -224,10 +224,7 @@ Public Class INLOA
     End Sub
     Private Sub KEYSUB2()
         On Error GoTo 30
-        ' Blanks become "0": in the focused row N here and in every shown row below.
-        For I = 0 To 6
-            If datain(N, I).Text = "" Then datain(N, I).Text = "0"
-        Next I
+        ' Blanks in every shown row become "0" before the row is stored.
         For I = 1 To 5
             If I > NLOAD Then Exit For
             J = I + K

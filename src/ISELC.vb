@@ -178,11 +178,6 @@ Public Class ISELC
     End Sub
     Private Sub KEYSUB2()
         On Error GoTo Err1
-        For I = 1 To 12
-            If datain(N, I).Text = "" Then
-                datain(N, I).Text = "0"
-            End If
-        Next I
         ' Saves the visible rows under the old offset K before KEYSUB2X moves K to L.
         ' Reversing these steps would store values under the wrong members.
         For I = 1 To 5
