@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class INMAT
 	Inherits System.Windows.Forms.Form
 
-    Private Sub JumpSub1()
+    Private Sub FIVEDIGITS()
         MJ = SJ
         Dim a As Object
         If InStr(MJ, "E") > 0 Then MJ = CStr(CDbl(SJ))
@@ -40,7 +40,7 @@ Partial Public Class INMAT
         End If
         a = Len(MJ)
 
-        MJ = MJ.Substring(CInt(a - 2), CInt(2))
+        MJ = MJ.Substring(CInt(a - 2), 2)
 
         ' Checking the last two characters keeps repeated resets from stacking the suffix.
         If MJ <> "*0" Then comboin(NN).Text = comboin(NN).Text & "*0"

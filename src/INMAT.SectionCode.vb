@@ -153,28 +153,28 @@ Partial Public Class INMAT
             ZY1 = ZX1
             GG = Math.Sqrt(KSIY1 / KSA)
         End If
-        ' Each result goes through JUMPSUB1 by way of the shared SJ and must be copied back before
+        ' Each result goes through FIVEDIGITS by way of the shared SJ and must be copied back before
         ' the next one is loaded.
         SJ = KSA
-        Call JUMPSUB1()
+        Call FIVEDIGITS()
         KSA = SJ
         SJ = KSIX1
-        Call JUMPSUB1()
+        Call FIVEDIGITS()
         KSIX1 = SJ
         SJ = KSIY1
-        Call JUMPSUB1()
+        Call FIVEDIGITS()
         KSIY1 = SJ
         SJ = KSJ
-        Call JUMPSUB1()
+        Call FIVEDIGITS()
         KSJ = SJ
         SJ = ZX1
-        Call JUMPSUB1()
+        Call FIVEDIGITS()
         ZX1 = SJ
         SJ = ZY1
-        Call JUMPSUB1()
+        Call FIVEDIGITS()
         ZY1 = SJ
         SJ = GG
-        Call JUMPSUB1()
+        Call FIVEDIGITS()
         GG = SJ
         ' A "*0" suffix zeroes the inertias, the torsion constant and the moduli, but keeps the
         ' area and GG.

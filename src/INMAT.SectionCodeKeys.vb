@@ -205,28 +205,28 @@ Partial Public Class INMAT
             AJ3 = BT
             DD = Math.Sqrt(NC / AA)
         End If
-        ' SJ is the single in/out slot for JUMPSUB1, so each value is loaded and read back before
+        ' SJ is the single in/out slot for FIVEDIGITS, so each value is loaded and read back before
         ' the next one.
         SJ = AA
-        JUMPSUB1()
+        FIVEDIGITS()
         AA = SJ
         SJ = BD
-        JUMPSUB1()
+        FIVEDIGITS()
         BD = SJ
         SJ = NC
-        JUMPSUB1()
+        FIVEDIGITS()
         NC = SJ
         SJ = CX
-        JUMPSUB1()
+        FIVEDIGITS()
         CX = SJ
         SJ = BT
-        JUMPSUB1()
+        FIVEDIGITS()
         BT = SJ
         SJ = AJ3
-        JUMPSUB1()
+        FIVEDIGITS()
         AJ3 = SJ
         SJ = DD
-        JUMPSUB1()
+        FIVEDIGITS()
         DD = SJ
         ' Area and radius of gyration are kept.
         If MJ1 = "*0" Then

@@ -601,15 +601,15 @@ OK_Err:
                 SUB1 = 100
         End Select
 
-        ' SJ carries each value into JUMPSUB1 and back, so the seven values must pass through one
+        ' SJ carries each value into FIVEDIGITS and back, so the seven values must pass through one
         ' at a time.
-        SJ = AAA : Call JUMPSUB1() : AAA = SJ
-        SJ = KAREA : Call JUMPSUB1() : KAREA = SJ
-        SJ = KYYY : Call JUMPSUB1() : KYYY = SJ
-        SJ = KZZZ : Call JUMPSUB1() : KZZZ = SJ
-        SJ = NUYY : Call JUMPSUB1() : NUYY = SJ
-        SJ = NUZZ : Call JUMPSUB1() : NUZZ = SJ
-        SJ = SUB1 : Call JUMPSUB1() : SUB1 = SJ
+        SJ = AAA : Call FIVEDIGITS() : AAA = SJ
+        SJ = KAREA : Call FIVEDIGITS() : KAREA = SJ
+        SJ = KYYY : Call FIVEDIGITS() : KYYY = SJ
+        SJ = KZZZ : Call FIVEDIGITS() : KZZZ = SJ
+        SJ = NUYY : Call FIVEDIGITS() : NUYY = SJ
+        SJ = NUZZ : Call FIVEDIGITS() : NUZZ = SJ
+        SJ = SUB1 : Call FIVEDIGITS() : SUB1 = SJ
 
         ' The column order must match OK_Click: column 1 is AAA (stored in PROPS column 3) and
         ' column 7 is SUB1 (PROPS column 9).
