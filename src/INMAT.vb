@@ -59,7 +59,7 @@ Partial Public Class INMAT
         ' CHK is shared with DATACHECK, so the text must be copied into it before the call and
         ' read back after.
         TB = CType(sender, System.Windows.Forms.TextBox)
-        CHK = CStr(TB.Text)
+        CHK = TB.Text
         Call DATACHECK()                          'データチェック
         ' The box ends up showing the checked number. For example, "" becomes "0", "1.50" becomes
         ' "1.5", and "1-2" gives the error message and becomes "0".
@@ -108,7 +108,7 @@ Partial Public Class INMAT
             ' The scroll offset maps a screen row to a table row. For example, with LK = 3, screen
             ' row 2 is stored in row 5.
             J = I + LK
-            MATER(J) = CStr(comboin(I).Text)
+            MATER(J) = comboin(I).Text
             For JJ = 1 To 7
                 ' Columns 1 to 7 go to PROPS columns 3 to 9, so PROPS columns 1 and 2 are not
                 ' touched here. CSng narrows each value to Single.
