@@ -511,7 +511,7 @@ Public Class ZUKEI
                                     IXP2 = IXP + 4 * FSCALE
                                     IXP3 = IXP + 4 * FSCALE
                                 End If
-                                JUMP1419()
+                                JARROW()
                             Case 2
                                 ' Only this component's length is also multiplied by FSCALE.
                                 R1 = (D1 / FMAX) * FGRMAX * FSCALE
@@ -528,7 +528,7 @@ Public Class ZUKEI
                                     IXP3 = IXP + 4 * FSCALE
                                     IYP3 = IYP - 6 * FSCALE
                                 End If
-                                JUMP1419()
+                                JARROW()
                             Case 3
                                 R1 = (D1 / FMAX) * FGRMAX
                                 IXP1 = IXP
@@ -544,7 +544,7 @@ Public Class ZUKEI
                                     IYP2 = IYP - 4 * FSCALE
                                     IYP3 = IYP - 4 * FSCALE
                                 End If
-                                JUMP1419()
+                                JARROW()
                             Case 4
                                 ' The arc size is |D1| / FMMAX * 50; with FMMAX 20 and D1 10 it is
                                 ' 25 pixels. Component 4 draws an arc half as wide as it is tall,
@@ -569,7 +569,7 @@ Public Class ZUKEI
                                     EX2 = IXP4 - 5 * FSCALE
                                     EY2 = IYP4 - 5 * FSCALE
                                 End If
-                                JUMP1461(EX1, EY1, EX2, EY2)
+                                JMOMENT(EX1, EY1, EX2, EY2)
                             Case 5
                                 IRMH = Math.Abs((D1 / FMMAX) * FMGRMAX)
                                 IRMW = IRMH
@@ -590,7 +590,7 @@ Public Class ZUKEI
                                     EX2 = IXP4 - 6 * FSCALE
                                     EY2 = IYP4 - 2 * FSCALE
                                 End If
-                                JUMP1461(EX1, EY1, EX2, EY2)
+                                JMOMENT(EX1, EY1, EX2, EY2)
                             Case 6
                                 IRMW = Math.Abs((D1 / FMMAX) * FMGRMAX)
                                 IRMH = IRMW * 0.5
@@ -611,7 +611,7 @@ Public Class ZUKEI
                                     EX2 = IXP4 - 5 * FSCALE
                                     EY2 = IYP4
                                 End If
-                                JUMP1461(EX1, EY1, EX2, EY2)
+                                JMOMENT(EX1, EY1, EX2, EY2)
                         End Select
                     End If
                 Next
@@ -624,7 +624,7 @@ Public Class ZUKEI
     ''' Draws the arrow shaft from the node to (IXP1, IYP1) and two barbs, reading the fields the
     ''' caller set just before.
     ''' </summary>
-    Private Sub JUMP1419()
+    Private Sub JARROW()
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
         graphicsObj.DrawLine(Pens.Red, IXP, IYP, IXP1, IYP1)
         graphicsObj.DrawLine(Pens.Red, IXP, IYP, IXP2, IYP2)
@@ -636,7 +636,7 @@ Public Class ZUKEI
     ''' Draws a moment arc in a box of IRMW by IRMH set around the node. A zero width or height is
     ''' drawn at a size of 5. The arrowhead strokes go from (IXP4, IYP4) to the caller's points.
     ''' </summary>
-    Private Sub JUMP1461(ByVal XA1 As Object, ByVal YA1 As Object, ByVal E1 As Object, ByVal E2 As Object)
+    Private Sub JMOMENT(ByVal XA1 As Object, ByVal YA1 As Object, ByVal E1 As Object, ByVal E2 As Object)
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
         Dim S1 As Object
         Dim S2 As Object
@@ -655,7 +655,7 @@ Public Class ZUKEI
     ''' <summary>
     ''' Draws the arc only; JKYOKAI skips the call when the size rounds to 0.
     ''' </summary>
-    Private Sub JUMP1464()
+    Private Sub JARC()
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
         Dim A1, A2 As Object
         A1 = IXP - (IRMW / 2)
@@ -829,17 +829,17 @@ Public Class ZUKEI
                                 IXP2 = IXP + 4 * FSCALE
                                 IXP3 = IXP + 4 * FSCALE
                             End If
-                            JUMP1419()
+                            JARROW()
                             KXP = IXP
                             KYP = IYP - 1 * FSCALE
                             KXP1 = IXP1
                             KYP1 = KYP
-                            JUMP1423()
+                            JSHAFT()
                             KXP = IXP
                             KYP = IYP + 1 * FSCALE
                             KXP1 = IXP1
                             KYP1 = KYP
-                            JUMP1423()
+                            JSHAFT()
                         Case 2
                             D2 = (D1 / FMAX) * FGRMAX
                             IXP1 = IXP - D2 * 0.866
@@ -854,17 +854,17 @@ Public Class ZUKEI
                                 IXP3 = IXP + 4 * FSCALE
                                 IYP3 = IYP - 6 * FSCALE
                             End If
-                            JUMP1419()
+                            JARROW()
                             KXP = IXP - 1 * FSCALE
                             KYP = IYP
                             KXP1 = IXP1 - 1 * FSCALE
                             KYP1 = IYP1
-                            JUMP1423()
+                            JSHAFT()
                             KXP = IXP + 1 * FSCALE
                             KYP = IYP
                             KXP1 = IXP1 + 1 * FSCALE
                             KYP1 = IYP1
-                            JUMP1423()
+                            JSHAFT()
                         Case 3
                             D2 = (D1 / FMAX) * FGRMAX
                             IXP1 = IXP
@@ -877,17 +877,17 @@ Public Class ZUKEI
                                 IYP2 = IYP - 4 * FSCALE
                                 IYP3 = IYP - 4 * FSCALE
                             End If
-                            JUMP1419()
+                            JARROW()
                             KXP = IXP - 1 * FSCALE
                             KYP = IYP
                             KXP1 = KXP
                             KYP1 = IYP1
-                            JUMP1423()
+                            JSHAFT()
                             KXP = IXP + 1 * FSCALE
                             KYP = IYP
                             KXP1 = KXP
                             KYP1 = IYP1
-                            JUMP1423()
+                            JSHAFT()
                         Case 4
                             IRMH = Math.Abs((D1 / FMMAX) * FMGRMAX)
                             IRMW = IRMH * 0.5
@@ -909,7 +909,7 @@ Public Class ZUKEI
                             End If
                             If IRMH = 0 Then
                             Else
-                                JUMP1464()
+                                JARC()
                             End If
                         Case 5
                             IRMH = Math.Abs((D1 / FMMAX) * FMGRMAX)
@@ -932,7 +932,7 @@ Public Class ZUKEI
                             End If
                             If IRMH = 0 Then
                             Else
-                                JUMP1464()
+                                JARC()
                             End If
                         Case 6
                             IRMW = Math.Abs((D1 / FMMAX) * FMGRMAX)
@@ -955,7 +955,7 @@ Public Class ZUKEI
                             End If
                             If IRMH = 0 Then
                             Else
-                                JUMP1464()
+                                JARC()
                             End If
                     End Select
                 End If
@@ -967,7 +967,7 @@ Public Class ZUKEI
     ''' <summary>
     ''' Draws one line from (KXP, KYP) to (KXP1, KYP1), an extra shaft for a reaction arrow.
     ''' </summary>
-    Private Sub JUMP1423()
+    Private Sub JSHAFT()
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
         graphicsObj.DrawLine(Pens.Red, KXP, KYP, KXP1, KYP1)
         graphicsObj.Dispose()
