@@ -636,7 +636,7 @@ Public Class ZUKEI
     ''' Draws a moment arc in a box of IRMW by IRMH set around the node. A zero width or height is
     ''' drawn at a size of 5. The arrowhead strokes go from (IXP4, IYP4) to the caller's points.
     ''' </summary>
-    Private Sub JMOMENT(ByVal XA1 As Object, ByVal YA1 As Object, ByVal E1 As Object, ByVal E2 As Object)
+    Private Sub JMOMENT(ByVal EX1 As Object, ByVal EY1 As Object, ByVal EX2 As Object, ByVal EY2 As Object)
         Dim graphicsObj As Graphics = PictureBox1.CreateGraphics
         Dim S1 As Object
         Dim S2 As Object
@@ -647,8 +647,8 @@ Public Class ZUKEI
             IRMH = 5
         End If
         graphicsObj.DrawArc(Pens.Red, CSng(S1), CSng(S2), IRMW, IRMH, SR, ER)
-        graphicsObj.DrawLine(Pens.Blue, IXP4, IYP4, XA1, YA1)
-        graphicsObj.DrawLine(Pens.Blue, IXP4, IYP4, E1, E2)
+        graphicsObj.DrawLine(Pens.Blue, IXP4, IYP4, EX1, EY1)
+        graphicsObj.DrawLine(Pens.Blue, IXP4, IYP4, EX2, EY2)
         graphicsObj.Dispose()
     End Sub
 
