@@ -1094,7 +1094,7 @@ Public Class ZUKEI
         ' non-numeric box reads as 0.
         BSC = Val(TextBox2.Text) / ZSCALE
         For IELEM = 1 To NELEM
-            Dim x11, x12 As Object
+            Dim Z1, Z2 As Object
             K = LNODS(IELEM, 1)
             L = LNODS(IELEM, 2)
             ' X1, Y1, X2 and Y2 are Integer fields, so the plan coordinates are rounded before the
@@ -1102,13 +1102,13 @@ Public Class ZUKEI
             ' columns.
             X1 = COORD(K, 1)
             Y1 = COORD(K, 2)
-            x11 = COORD(K, 3)
+            Z1 = COORD(K, 3)
             X2 = COORD(L, 1)
             Y2 = COORD(L, 2)
-            x12 = COORD(L, 3)
+            Z2 = COORD(L, 3)
             XE = (XG(K) + XG(L)) / 2
             YE = (YG(K) + YG(L)) / 2
-            If X1 = X2 And Y1 = Y2 And x11 <> x12 Then
+            If X1 = X2 And Y1 = Y2 And Z1 <> Z2 Then
                 If YCODL(IELEM) = "X" Then
                     IXP1 = XE - BSC * 0.866
                     IYP1 = YE + BSC / 2
