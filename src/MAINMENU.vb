@@ -76,7 +76,7 @@ Public Class MAINMENU
     End Sub
 
     Private Sub DrawZukei()
-        Dim XXMAX, j, k, n, M, XC, YC, X1, Y1, X2, Y2
+        Dim XXMAX, j, k, n, M, IX, JX, X1, Y1, X2, Y2
         ' A zero FSCALE would collapse the drawing, so it defaults to 1.
         If FSCALE = 0 Then FSCALE = 1
         ' The drawing goes straight onto the form and is not kept, so every handler calls this
@@ -153,12 +153,12 @@ Public Class MAINMENU
         For IELEM = 1 To NELEM
             ' Columns 1 and 2 of LNODS are the end node numbers of a member. They must lie in
             ' 1..NPOIN or the XG lookup fails.
-            XC = LNODS(IELEM, 1)
-            YC = LNODS(IELEM, 2)
-            X1 = XG(CInt(XC))
-            Y1 = YG(CInt(XC))
-            X2 = XG(CInt(YC))
-            Y2 = YG(CInt(YC))
+            IX = LNODS(IELEM, 1)
+            JX = LNODS(IELEM, 2)
+            X1 = XG(CInt(IX))
+            Y1 = YG(CInt(IX))
+            X2 = XG(CInt(JX))
+            Y2 = YG(CInt(JX))
             g.DrawLine(pb, X1, Y1, X2, Y2)
         Next IELEM
 
