@@ -1178,9 +1178,7 @@ Public Class ZUKEI
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim wid As Integer = PictureBox1.Width
-        Dim hei As Integer = PictureBox1.Height
-        e.Graphics.DrawImage(PictureBox1.Image, 50, 100, wid, hei)
+        e.Graphics.DrawImage(PictureBox1.Image, 50, 100, PictureBox1.Width, PictureBox1.Height)
     End Sub
 
     ''' <summary>
