@@ -524,7 +524,7 @@ Public Class INSET
         GRAVI = TextBox30.Text  '比重
 
         Dim s As String '方向
-        s = CStr(ComboBox1.Text)
+        s = ComboBox1.Text
         MJ = Microsoft.VisualBasic.Right(s, 1)
         ' This is the inverse of the mapping in the load handler. "-Y" gives Asc("Y")-87=2, then
         ' the leading "-" makes it -2.
