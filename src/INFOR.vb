@@ -348,11 +348,11 @@ KEYSUB2_Error:
         N = CInt(CStr(sender.TabIndex).Substring(0, 1))     '内部表示行
         M = CInt(CStr(sender.TabIndex).Substring(1, 1))     '内部表示項目
         Dim NN, MM      '再表示なし
-        Dim xxx As TextBox
-        xxx = CType(sender, TextBox)
-        CHK = xxx.Text
+        Dim TXTB As TextBox
+        TXTB = CType(sender, TextBox)
+        CHK = TXTB.Text
         Call DATACHECK()    'ﾘﾀｰﾝの入力はここでチェック
-        xxx.Text = CHK
+        TXTB.Text = CHK
     End Sub
     Private Sub DATACHECK()
         On Error GoTo DATACHECK_Error
