@@ -209,8 +209,6 @@ Public Class ISBOU
 
         For I = 1 To 5        ' ROW
             If I > NBOUN Then Exit For
-            Dim X As Object
-            X = ""
             J = I + K
             LBOUN(J) = CInt(datain(I, 0).Text)
             For JJ = 1 To 6   ' COLUMN

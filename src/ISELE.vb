@@ -179,7 +179,7 @@ LABK1:
     End Sub
     Private Sub KEYSUB2X()
 
-        Dim II, III
+        Dim III
         III = 5
         If NELEM < 5 Then : III = NELEM : End If
         ' Rows past NELEM keep blank labels.
@@ -344,7 +344,7 @@ LABC1:
             NCUTP(J) = datain(I, 5).Text
             ZAKTL(J) = datain(I, 6).Text
         Next I
-        Dim DIVVV, CUTMC, CUTMN, NC1 As Object
+        Dim DIVVV, CUTMC, NC1 As Object
         For NC1 = 1 To NELEM
             If CUTLE(NC1) <= 0 Then
                 If NCUTP(NC1) < 2 Then : NCUTP(NC1) = 2 : End If
