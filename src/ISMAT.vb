@@ -224,7 +224,7 @@ err:
             labelin(I).Text = "   "
         Next
 
-        For I = 1 To CInt(LIN)
+        For I = 1 To LIN
             K = L
             J = I + K
             labelin(I).Text = CStr(J)
@@ -245,10 +245,10 @@ err:
         M = CInt(CStr(sender.TabIndex).Substring(1, 1))
 
         ' The "=" itself then fails the check below, so only the copied value stays in the box.
-        If N > 1 And CStr(e.KeyChar) = "=" Then datain(N, M).Text = datain(N - 1, M).Text
+        If N > 1 And e.KeyChar = "=" Then datain(N, M).Text = datain(N - 1, M).Text
 
         ' Only characters are filtered here. Misplaced "." or "-" is caught by DATACHECK on Leave.
-        If ((e.KeyChar < "0"c) Or (e.KeyChar > "9"c)) And (CStr(e.KeyChar) <> vbBack) And (e.KeyChar <> "."c) And (e.KeyChar <> "-"c) Then
+        If ((e.KeyChar < "0"c) Or (e.KeyChar > "9"c)) And (e.KeyChar <> vbBack) And (e.KeyChar <> "."c) And (e.KeyChar <> "-"c) Then
             e.Handled = True
         End If
     End Sub
