@@ -1665,10 +1665,10 @@ ErrorHandler:
 
         ' Area and IK are always shortened. The second moments and moduli are zeroed when the name
         ' had an extra "*" field, which matches the caller's handling of a "*0" ending.
-        SJ = AA : JUMPSUB1() : AA = SJ
-        If Module1.KEYWORD = 0 Then SJ = IY : JUMPSUB1() : IY = SJ : SJ = IZ : JUMPSUB1() : IZ = SJ : SJ = IJ : JUMPSUB1() : IJ = SJ : SJ = ZZ : JUMPSUB1() : ZZ = SJ : SJ = ZY : JUMPSUB1() : ZY = SJ
+        SJ = AA : FIVEDIGITS() : AA = SJ
+        If Module1.KEYWORD = 0 Then SJ = IY : FIVEDIGITS() : IY = SJ : SJ = IZ : FIVEDIGITS() : IZ = SJ : SJ = IJ : FIVEDIGITS() : IJ = SJ : SJ = ZZ : FIVEDIGITS() : ZZ = SJ : SJ = ZY : FIVEDIGITS() : ZY = SJ
         If Module1.KEYWORD = 1 Then IY = 0 : IZ = 0 : IJ = 0 : ZZ = 0 : ZY = 0
-        SJ = IK : JUMPSUB1() : IK = SJ
+        SJ = IK : FIVEDIGITS() : IK = SJ
     End Sub
 
 
@@ -1688,7 +1688,7 @@ ErrorHandler:
     ''' to two decimals. Callers pass the value in SJ and read it back from SJ. MJ, ML and L are
     ''' overwritten.
     ''' </summary>
-    Private Sub JUMPSUB1()
+    Private Sub FIVEDIGITS()
         'SSPACKには5文字以外の小数点指示は使えないので、補正する。
 
         MJ = CStr(SJ)
