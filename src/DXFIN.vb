@@ -743,31 +743,31 @@ LOOP5:
             If M1 = "B" Or M1 = "P" Then MATDATA2() : MATER(Module1.I) = DMATE(Module1.I)
             If M1 = "F" Or M1 = "K" Then MATDATA3() : MATER(Module1.I) = "-"
 
-            PROPS(Module1.I, 1) = CSng(P1)
-            PROPS(Module1.I, 2) = CSng(P2)
-            PROPS(Module1.I, 10) = CSng(P3)
-            PROPS(Module1.I, 11) = CSng(P4)
-            PROPS(Module1.I, 12) = CSng(P5)
-            PROPS(Module1.I, 13) = CSng(GRAVI)
+            PROPS(Module1.I, 1) = P1
+            PROPS(Module1.I, 2) = P2
+            PROPS(Module1.I, 10) = P3
+            PROPS(Module1.I, 11) = P4
+            PROPS(Module1.I, 12) = P5
+            PROPS(Module1.I, 13) = GRAVI
             ' For "K" sections, property 13 is zero instead of GRAVI.
             If M1 = "K" Then PROPS(Module1.I, 13) = 0
 
             ' A "/a*b" ending on the section name replaces properties 10 and 11.
-            If FF <> 0 Then PROPS(Module1.I, 10) = CSng(FF) : PROPS(Module1.I, 11) = CSng(FB)
+            If FF <> 0 Then PROPS(Module1.I, 10) = FF : PROPS(Module1.I, 11) = FB
 
-            PROPS(Module1.I, 3) = CSng(AA)
-            PROPS(Module1.I, 9) = CSng(IK)
+            PROPS(Module1.I, 3) = AA
+            PROPS(Module1.I, 9) = IK
             ' The section routines overwrite MJ and ML, so this test sees their final values. With
             ' the "*0" ending, properties 4-8 stay zero.
             If ML > 0 Then
                 If Mid(MJ, ML - 1, 2) = "*0" Then
                     MATER(Module1.I) = MATER(Module1.I) & "*0"
                 Else
-                    PROPS(Module1.I, 4) = CSng(IY)
-                    PROPS(Module1.I, 5) = CSng(IZ)
-                    PROPS(Module1.I, 6) = CSng(IJ)
-                    PROPS(Module1.I, 7) = CSng(ZY)
-                    PROPS(Module1.I, 8) = CSng(ZZ)
+                    PROPS(Module1.I, 4) = IY
+                    PROPS(Module1.I, 5) = IZ
+                    PROPS(Module1.I, 6) = IJ
+                    PROPS(Module1.I, 7) = ZY
+                    PROPS(Module1.I, 8) = ZZ
                 End If
             End If
         Next Module1.I
