@@ -1,7 +1,7 @@
 Public Class IDSAVE
 
     Private Sub IDSAVE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Len_Renamed, Ext, OutFileName
+        Dim Ext, OutFileName
         Dim f1 As New SaveFileDialog()
         Dim txt200X As TXTOUT
         OutFileName = "BACKUP.MRX"
@@ -40,7 +40,6 @@ Public Class IDSAVE
                     L = InStr(MJ.Replace("/", "\"), "\")
                     MJ = MJ.Substring(MJ.Length - (Ext - L))
                 End While
-                Len_Renamed = MJ
                 DR0 = DRX.Substring(0, LL - Ext)
                 DR1 = DR0
             End If
