@@ -1,7 +1,7 @@
 Public Class IDSAVE
 
     Private Sub IDSAVE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Ext, OutFileName
+        Dim ML, OutFileName
         Dim f1 As New SaveFileDialog()
         Dim txt200X As TXTOUT
         OutFileName = "BACKUP.MRX"
@@ -33,14 +33,14 @@ Public Class IDSAVE
                 MJ = DRX
                 L = 1
                 ' Strips one folder per pass up to each "\" or "/"; afterwards MJ is the bare name and
-                ' Ext its length. Example: "C:\A\B.MRX" gives DRX "C:\A\B", MJ "B", Ext 1 and DR0
+                ' ML its length. Example: "C:\A\B.MRX" gives DRX "C:\A\B", MJ "B", ML 1 and DR0
                 ' "C:\A\" with its trailing backslash.
                 While L > 0
-                    Ext = Len(MJ)
+                    ML = Len(MJ)
                     L = InStr(MJ.Replace("/", "\"), "\")
-                    MJ = MJ.Substring(MJ.Length - (Ext - L))
+                    MJ = MJ.Substring(MJ.Length - (ML - L))
                 End While
-                DR0 = DRX.Substring(0, LL - Ext)
+                DR0 = DRX.Substring(0, LL - ML)
                 DR1 = DR0
             End If
 name0:
