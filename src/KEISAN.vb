@@ -54,7 +54,7 @@ Partial Public Class KEISAN
         Dim KADR, LK, KADR2, NSIZE As Long
         Dim NCONN(), NEWNO(), NORD(), JLNODS(), IFREE(), JCONN(), IQUE(), OLDNO() As Integer
         Dim NOD1, NOD2, MATNO As Integer
-        Dim NCN, NEXTN, TMPA, TMPB, ISWAP, NODEC, JS, NBW, JE, NCC
+        Dim NCN, NEXTN, TMPA, ISWAP, NODEC, JS, NBW, JE, NCC
         Dim MBMIN, MBCUR, IF5, ILNODS, MBANDW, IDIFF, IOFF, NTDOF1, IDIF
         Dim QZ1, QY1, QZ2, QY2, QRZ, QRY, QZX, QYX As Double
         Dim RATC, RATBY, RATBZ As Double
@@ -913,8 +913,7 @@ Partial Public Class KEISAN
                         IGW = LNODS(IELEM, JNODE)
                         If IGV > IGW Then
                             TMPA = IGV
-                            TMPB = IGW
-                            IGV = TMPB
+                            IGV = IGW
                             IGW = TMPA
                             ISWAP = 1
                         End If
