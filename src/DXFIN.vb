@@ -743,31 +743,31 @@ LOOP5:
             If M1 = "B" Or M1 = "P" Then MATDATA2() : MATER(Module1.I) = DMATE(Module1.I)
             If M1 = "F" Or M1 = "K" Then MATDATA3() : MATER(Module1.I) = "-"
 
-            PROPS(Module1.I, 1) = CSng(P1)
-            PROPS(Module1.I, 2) = CSng(P2)
-            PROPS(Module1.I, 10) = CSng(P3)
-            PROPS(Module1.I, 11) = CSng(P4)
-            PROPS(Module1.I, 12) = CSng(P5)
-            PROPS(Module1.I, 13) = CSng(GRAVI)
+            PROPS(Module1.I, 1) = P1
+            PROPS(Module1.I, 2) = P2
+            PROPS(Module1.I, 10) = P3
+            PROPS(Module1.I, 11) = P4
+            PROPS(Module1.I, 12) = P5
+            PROPS(Module1.I, 13) = GRAVI
             ' For "K" sections, property 13 is zero instead of GRAVI.
             If M1 = "K" Then PROPS(Module1.I, 13) = 0
 
             ' A "/a*b" ending on the section name replaces properties 10 and 11.
-            If FF <> 0 Then PROPS(Module1.I, 10) = CSng(FF) : PROPS(Module1.I, 11) = CSng(FB)
+            If FF <> 0 Then PROPS(Module1.I, 10) = FF : PROPS(Module1.I, 11) = FB
 
-            PROPS(Module1.I, 3) = CSng(AA)
-            PROPS(Module1.I, 9) = CSng(IK)
+            PROPS(Module1.I, 3) = AA
+            PROPS(Module1.I, 9) = IK
             ' The section routines overwrite MJ and ML, so this test sees their final values. With
             ' the "*0" ending, properties 4-8 stay zero.
             If ML > 0 Then
                 If Mid(MJ, ML - 1, 2) = "*0" Then
                     MATER(Module1.I) = MATER(Module1.I) & "*0"
                 Else
-                    PROPS(Module1.I, 4) = CSng(IY)
-                    PROPS(Module1.I, 5) = CSng(IZ)
-                    PROPS(Module1.I, 6) = CSng(IJ)
-                    PROPS(Module1.I, 7) = CSng(ZY)
-                    PROPS(Module1.I, 8) = CSng(ZZ)
+                    PROPS(Module1.I, 4) = IY
+                    PROPS(Module1.I, 5) = IZ
+                    PROPS(Module1.I, 6) = IJ
+                    PROPS(Module1.I, 7) = ZY
+                    PROPS(Module1.I, 8) = ZZ
                 End If
             End If
         Next Module1.I
@@ -1665,10 +1665,10 @@ ErrorHandler:
 
         ' Area and IK are always shortened. The second moments and moduli are zeroed when the name
         ' had an extra "*" field, which matches the caller's handling of a "*0" ending.
-        SJ = AA : JUMPSUB1() : AA = SJ
-        If Module1.KEYWORD = 0 Then SJ = IY : JUMPSUB1() : IY = SJ : SJ = IZ : JUMPSUB1() : IZ = SJ : SJ = IJ : JUMPSUB1() : IJ = SJ : SJ = ZZ : JUMPSUB1() : ZZ = SJ : SJ = ZY : JUMPSUB1() : ZY = SJ
+        SJ = AA : FIVEDIGITS() : AA = SJ
+        If Module1.KEYWORD = 0 Then SJ = IY : FIVEDIGITS() : IY = SJ : SJ = IZ : FIVEDIGITS() : IZ = SJ : SJ = IJ : FIVEDIGITS() : IJ = SJ : SJ = ZZ : FIVEDIGITS() : ZZ = SJ : SJ = ZY : FIVEDIGITS() : ZY = SJ
         If Module1.KEYWORD = 1 Then IY = 0 : IZ = 0 : IJ = 0 : ZZ = 0 : ZY = 0
-        SJ = IK : JUMPSUB1() : IK = SJ
+        SJ = IK : FIVEDIGITS() : IK = SJ
     End Sub
 
 
@@ -1688,7 +1688,7 @@ ErrorHandler:
     ''' to two decimals. Callers pass the value in SJ and read it back from SJ. MJ, ML and L are
     ''' overwritten.
     ''' </summary>
-    Private Sub JUMPSUB1()
+    Private Sub FIVEDIGITS()
         'SSPACKには5文字以外の小数点指示は使えないので、補正する。
 
         MJ = CStr(SJ)
