@@ -10,7 +10,7 @@ Public Class IDLOAD
 
     End Sub
 
-    Private Sub INLOA_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub IDLOAD_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim M
         Dim OFDialog1 As New OpenFileDialog() '読み込み用ダイアログボックス
 
