@@ -367,16 +367,16 @@ BLABLA:
     Private Sub KEYSUB2X()
         'ターゲット区画名、および区画名変更
         On Error GoTo BLABLA
-        Dim TTT
-        TTT = 5
+        Dim LIN
+        LIN = 5
         ' With fewer than five materials, only that many rows are filled. The labels are blanked
         ' first so unused rows show no number.
-        If NMATS < 5 Then TTT = NMATS
+        If NMATS < 5 Then LIN = NMATS
 
         For I = 1 To 5
             labelin(I).Text = "   "
         Next I
-        For I = 1 To TTT
+        For I = 1 To LIN
             J = I + LK
             labelin(I).Text = J
             comboin(I).Text = MATER(J)
