@@ -345,7 +345,7 @@ Public Class MAINMENU
 
     End Sub
 
-    Private Sub CMCF1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDF1.Click
+    Private Sub CMDF1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDF1.Click
         Dim f1 As New IDLOAD  'オープンダイアログの定義
         f1.ShowDialog()                   '実行
         f1.Dispose()                      '解放
@@ -354,12 +354,12 @@ Public Class MAINMENU
         CMDR1.Focus()
     End Sub
 
-    Private Sub CMCF2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDF2.Click
+    Private Sub CMDF2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDF2.Click
         frm_sv.ShowDialog()                   '実行
         Call DrawZukei()
     End Sub
 
-    Private Sub CMCF4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDF4.Click
+    Private Sub CMDF4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDF4.Click
         Dim f1 As New IDLOAD
         Dim f2 As New ODLOAD
         f1.ShowDialog()

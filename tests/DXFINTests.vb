@@ -107,7 +107,7 @@ Public Class DXFINTests
         Assert.NotEqual(file, FL0)
         Dim saved = Path.Combine(Path.GetDirectoryName(file), "SAMPLE.MRX")
         FileNames.Enqueue(saved)
-        Invoke(Main, "CMCF2_Click", Main.CMDF2, EventArgs.Empty)
+        Invoke(Main, "CMDF2_Click", Main.CMDF2, EventArgs.Empty)
         Assert.Equal("SAMPLE", IO.File.ReadAllLines(saved)(0))
         Assert.Equal(drawing, IO.File.ReadAllText(file))
     End Sub
