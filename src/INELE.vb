@@ -25,7 +25,7 @@ Public Class INELE
     Dim Y As Integer
     Dim YC As String
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub INELE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         datain(1, 1) = TextBox1
         datain(1, 2) = TextBox2
         datain(1, 3) = TextBox3

@@ -9,7 +9,7 @@ Public Class INFOR
     End Sub  '新しいフォームが開かれる
 
 #Region "節点荷重の入力"
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub INFOR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         datain(1, 0) = TextBox10
         datain(1, 1) = TextBox11
         datain(1, 2) = TextBox12

@@ -10,7 +10,7 @@ Public Class INLOA
     Dim VL(,) As String
     Dim TC(,,) As Double
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub INLOA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         datain(1, 0) = TextBox10
         datain(1, 1) = TextBox11
         datain(1, 2) = TextBox12

@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class INMAT
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub INMAT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         buttonin(1) = Button1
         comboin(1) = ComboBox10
         labelin(1) = Label11

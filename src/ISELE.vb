@@ -9,7 +9,7 @@ Public Class ISELE
     Dim YCODP0(,), CUTLE0(), ZAKTL0() As Single
     Dim NCUTP0() As Integer
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ISELE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         datain(1, 0) = TextBox10 : datain(1, 1) = TextBox11 : datain(1, 2) = TextBox12
         datain(1, 3) = TextBox13 : datain(1, 4) = TextBox14 : datain(1, 5) = TextBox15
         datain(1, 6) = TextBox16

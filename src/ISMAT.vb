@@ -15,7 +15,7 @@ Public Class ISMAT
     Dim datain(5, 5) As TextBox
     Dim PROPS0(,) As Single
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ISMAT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '== 数値入力確認    KeyDown イベントハンドラ ==
         datain(1, 1) = TextBox11
         datain(1, 2) = TextBox12

@@ -3,7 +3,7 @@ Public Class KY_00
     Dim checkin(5) As CheckBox
     Dim datain(5, 2) As TextBox
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub KY_00_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim KX As Integer
 

@@ -12,7 +12,7 @@ Public Class TXTOUT
         '    InitializeComponent() 呼び出しの後で初期化を追加します
     End Sub
 
-    Private Sub TEXTOUT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TXTOUT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim FILENAME As Object
         Dim N As Object
