@@ -245,11 +245,11 @@ Partial Public Class INMAT
 
                 'F1 =====  ADD 1 MATs
             Case Keys.F1
-                KEYSUBF1() : MM = 21
+                LK0 = LK : KEYSUB2() : KEYSUBF1() : MM = 21
 
                 'F6 =====  DELETE MATs
             Case Keys.F6
-                If NMATS > 1 Then KEYSUBF6() : MM = 26
+                If NMATS > 1 Then LK0 = LK : KEYSUB2() : KEYSUBF6() : MM = 26
         End Select
 
         '   Call Change Condition
@@ -317,10 +317,10 @@ Partial Public Class INMAT
                 OK.Focus()
                 'F1 =====  ADD 1 MATs
             Case Keys.F1
-                KEYSUBF1() : MM = 21
+                LK0 = LK : KEYSUB2() : KEYSUBF1() : MM = 21
                 'F6 =====  DELETE MATs
             Case Keys.F6
-                If NMATS > 1 Then KEYSUBF6() : MM = 26
+                If NMATS > 1 Then LK0 = LK : KEYSUB2() : KEYSUBF6() : MM = 26
         End Select
         If MM = 5 Or MM = 11 Then
             LL = LN + LK : KEYSUB2()
@@ -345,8 +345,9 @@ Partial Public Class INMAT
         Next
 
         For I = 1 To 5
-            ' Writes all five visible rows back at the offset they were displayed with (LK0), not
-            ' the new LK.
+            ' Writes the visible rows that exist back at the offset they were displayed with (LK0),
+            ' not the new LK.
+            If I > NMATS Then Exit For
             J = LK0 + I
             MATER(J) = comboin(I).Text
             For JJ = 1 To 7

@@ -53,6 +53,28 @@ Public Class EditorTests
         Assert.Equal("3", f.Label11.Text)
     End Sub
 
+    ' F1 and F6 store the shown page first, with five rows shown (from a box and from a combo)
+    ' and with fewer; the members' materials still follow the renumbering.
+    <Fact>
+    Public Sub MaterialInsertAndDeleteKeepEditsOnScreen()
+        TwelveMaterials()
+        Dim f As New INMAT
+        f.Show()
+        f.TextBox31.Text = "30"
+        Key(f, "TextBoxKD_KeyDown", f.TextBox51, Keys.F6)
+        Assert.Equal(30.0F, PROPS(3, 3))
+        f.ComboBox40.Text = "L75*75*6"
+        Key(f, "Combo_KeyDown", f.ComboBox20, Keys.F1)
+        Assert.Equal("L75*75*6", MATER(5))
+        LoadModel(Sample("portal.MRX"))
+        Dim g As New INMAT
+        g.Show()
+        g.TextBox21.Text = "7"
+        Key(g, "TextBoxKD_KeyDown", g.TextBox11, Keys.F1)
+        Assert.Equal(7.0F, PROPS(3, 3))
+        Assert.Equal({0, 2, 3, 2}, LMATS)
+    End Sub
+
     ' BS depth*width*web*flange*edge distance, with and without the rod suffix *0: leaving the
     ' combo (Combo_Leave) and scrolling off it with Down (COMBOLEAVEX).
     <Fact>
